@@ -28,6 +28,7 @@ Partial Public Class MainForm
         ' Ini rules
 
         ini.Sections(0).Keys("Program Version").TryParseValue(SystemVersion)
+        ini.Sections(0).Keys("TVMaze API").TryParseValue(TVMazeApi)
         ' The Boolean results of TryParseValue are ignored, so a value that fails to parse raises
         ' no error here.
         ini.Sections(1).Keys("Language").TryParseValue(SystemLanguage)
@@ -77,7 +78,7 @@ Partial Public Class MainForm
             Dim oResponse As HttpWebResponse = Nothing
             ' The show title is appended to the query as is. The same request is repeated in
             ' GetTitle.
-            oRequest = WebRequest.Create("https://api.tvmaze.com/singlesearch/shows?q=" + TVMazeTitle)
+            oRequest = WebRequest.Create(TVMazeApi + "/singlesearch/shows?q=" + TVMazeTitle)
             oResponse = oRequest.GetResponse()
             Dim sr As StreamReader = New StreamReader(oResponse.GetResponseStream())
             Dim sReadData As String = sr.ReadToEnd()
@@ -106,7 +107,7 @@ Partial Public Class MainForm
         ' caller.
         Dim oRequest As HttpWebRequest
         Dim oResponse As HttpWebResponse = Nothing
-        oRequest = WebRequest.Create("https://api.tvmaze.com/singlesearch/shows?q=" + TVMazeTitle)
+        oRequest = WebRequest.Create(TVMazeApi + "/singlesearch/shows?q=" + TVMazeTitle)
         oResponse = oRequest.GetResponse()
         Dim sr As StreamReader = New StreamReader(oResponse.GetResponseStream())
         Dim sReadData As String = sr.ReadToEnd()
@@ -130,7 +131,7 @@ Partial Public Class MainForm
             Dim oResponse As HttpWebResponse = Nothing
             ' ReadID comes from GetId. Season and episode keep their leading zero here, so S03E07
             ' produces "season=03&number=07".
-            oRequest = WebRequest.Create("https://api.tvmaze.com/shows/" + ReadID + "/episodebynumber?season=" + TVMazeSeason + "&number=" + TVMazeEpisode)
+            oRequest = WebRequest.Create(TVMazeApi + "/shows/" + ReadID + "/episodebynumber?season=" + TVMazeSeason + "&number=" + TVMazeEpisode)
 
             ' The request above has only been created, not sent, so returning here makes no
             ' network call. An empty TVMazeEpisode means GetEpisode has not matched any episode

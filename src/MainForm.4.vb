@@ -278,7 +278,7 @@ CheckErr:
         CountAVI = 0
         FileCountMKV.Text = ProgramLanguage.LangCountMKVTxT ' MKV: 0
         CountMKV = 0
-        FileCountMP4.Text = ProgramLanguage.LangCountMP4 ' MP4: 0
+        FileCountMP4.Text = ProgramLanguage.LangCountMP4TxT ' MP4: 0
         CountMP4 = 0
         FileCountSRT.Text = ProgramLanguage.LangCountSRTTxT ' SRT: 0
         CountSRT = 0

@@ -109,6 +109,7 @@ Partial Public Class MainForm
     Private SeasonToken As String
     Private SystemLanguage As String
     Private TvTitleToken As String
+    Private TVMazeApi As String
 
     Public LanguageIndex As Integer
     Public ThemeIndex As Integer

@@ -330,10 +330,15 @@ Public Class ProgramLanguage
         ' The first four split patterns are identical in both languages. Only the fifth, the space
         ' option, is translated, so its text differs by language while its index stays 4.
         SettingsForm.SplitDropBox.Items.Add("*-*")
+        ProgramLanguage.SplitByLine = "*-*"
         SettingsForm.SplitDropBox.Items.Add("* - *")
+        ProgramLanguage.SplitByLineSpace = "* - *"
         SettingsForm.SplitDropBox.Items.Add("* . *")
+        ProgramLanguage.SplitByDotSpace = "* . *"
         SettingsForm.SplitDropBox.Items.Add("*.*")
+        ProgramLanguage.SplitByDot = "*.*"
         SettingsForm.SplitDropBox.Items.Add("[SPACE]")
+        ProgramLanguage.SplitBySpace = "[SPACE]"
         SettingsForm.SplitDropBox.Location = New Point(143, 388)
         ProgramLanguage.ActivateAutoRunMsg = "You need to set a folder path!"
         SettingsForm.BtnOk.Text = "Ok"
@@ -557,10 +562,15 @@ Public Class ProgramLanguage
         SettingsForm.AddSubs.Text = "Vis SRT undertekst filer?"
         SettingsForm.AddSubs.Location = New Point(51, 349)
         SettingsForm.SplitDropBox.Items.Add("*-*")
+        ProgramLanguage.SplitByLine = "*-*"
         SettingsForm.SplitDropBox.Items.Add("* - *")
+        ProgramLanguage.SplitByLineSpace = "* - *"
         SettingsForm.SplitDropBox.Items.Add("* . *")
+        ProgramLanguage.SplitByDotSpace = "* . *"
         SettingsForm.SplitDropBox.Items.Add("*.*")
+        ProgramLanguage.SplitByDot = "*.*"
         SettingsForm.SplitDropBox.Items.Add("[MELLEMRUM]")
+        ProgramLanguage.SplitBySpace = "[MELLEMRUM]"
         SettingsForm.SplitDropBox.Location = New Point(148, 388)
         ProgramLanguage.ActivateAutoRunMsg = "Du skal vælge en mappe sti og aktiver [ Auto flyt filer ]"
         SettingsForm.BtnOk.Text = "Ok"

@@ -1,27 +1,11 @@
 Option Explicit On
 Imports System.Runtime.InteropServices
 Module modINI
-    Private Declare Unicode Function WritePrivateProfileString _
-    Lib "kernel32" Alias "WritePrivateProfileStringW" _
-    (ByVal lpApplicationName As String,
-    ByVal lpKeyName As String,
-    ByVal lpString As String,
-    ByVal lpFileName As String) As Integer
-
     ''' <summary>
     ''' One character is reserved for the terminating null, so values over 1023 characters are cut
     ''' short.
     ''' </summary>
     Private Const MAX_LENGTH As Integer = 1024
-
-    Private Declare Unicode Function GetPrivateProfileString _
-    Lib "kernel32" Alias "GetPrivateProfileStringW" _
-    (ByVal lpApplicationName As String,
-    ByVal lpKeyName As String,
-    ByVal lpDefault As String,
-    ByVal lpReturnedString As String,
-    ByVal nSize As Integer,
-    ByVal lpFileName As String) As Integer
 
     Public Sub writeIni(ByVal iniFileName As String,
                                    ByVal Section As String,
