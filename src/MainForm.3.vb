@@ -82,6 +82,7 @@ Partial Public Class MainForm
             oResponse = oRequest.GetResponse()
             Dim sr As StreamReader = New StreamReader(oResponse.GetResponseStream())
             Dim sReadData As String = sr.ReadToEnd()
+            sr.Close()
 
             ' The show id is kept as a string because it is only ever concatenated into the
             ' episode URL.
@@ -111,6 +112,7 @@ Partial Public Class MainForm
         oResponse = oRequest.GetResponse()
         Dim sr As StreamReader = New StreamReader(oResponse.GetResponseStream())
         Dim sReadData As String = sr.ReadToEnd()
+        sr.Close()
 
         ' Reads the canonical show name from the same response shape that GetId reads "id" from.
         ReadName = CStr(JObject.Parse(sReadData)("name"))
@@ -144,6 +146,7 @@ Partial Public Class MainForm
             oResponse = oRequest.GetResponse()
             Dim sr As StreamReader = New StreamReader(oResponse.GetResponseStream())
             Dim sReadData As String = sr.ReadToEnd()
+            sr.Close()
 
             ' Reads the episode title only when the service answers for this exact season and
             ' number.

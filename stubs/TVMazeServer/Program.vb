@@ -31,33 +31,39 @@ Module Program
         Loop
     End Sub
 
+    ''' <summary>Answers the requests of one connection, which stays open for the next one.</summary>
     Private Sub Serve(client As TcpClient)
         Using client
             Dim stream = client.GetStream()
             Dim reader As New StreamReader(stream, Encoding.ASCII)
-            Dim requestLine = reader.ReadLine()
-            ' The headers are read and ignored.
-            While Not String.IsNullOrEmpty(reader.ReadLine())
-            End While
-            If requestLine Is Nothing Then Return
-            Dim target = requestLine.Split(" "c)(1)
-            ' A proxy request carries the absolute address; a direct one only the path.
-            Dim address = New Uri(If(target.StartsWith("http://"), target, "http://127.0.0.1" & target))
-            Dim status As String = "200 OK"
-            Dim body As Byte() = Nothing
-            Try
-                body = Answer(address)
-            Catch ex As FileNotFoundException
-            End Try
-            If body Is Nothing Then
-                status = "404 Not Found"
-                body = Encoding.UTF8.GetBytes("Not Found")
-            End If
-            Console.WriteLine(status & " " & target)
-            Dim head = Encoding.ASCII.GetBytes("HTTP/1.1 " & status & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
-            stream.Write(head, 0, head.Length)
-            stream.Write(body, 0, body.Length)
+            Do
+                Dim requestLine = reader.ReadLine()
+                ' The headers are read and ignored.
+                While Not String.IsNullOrEmpty(reader.ReadLine())
+                End While
+                If requestLine Is Nothing Then Return
+                Respond(stream, requestLine.Split(" "c)(1))
+            Loop
         End Using
+    End Sub
+
+    Private Sub Respond(stream As Stream, target As String)
+        ' A proxy request carries the absolute address; a direct one only the path.
+        Dim address = New Uri(If(target.StartsWith("http://"), target, "http://127.0.0.1" & target))
+        Dim status As String = "200 OK"
+        Dim body As Byte() = Nothing
+        Try
+            body = Answer(address)
+        Catch ex As FileNotFoundException
+        End Try
+        If body Is Nothing Then
+            status = "404 Not Found"
+            body = Encoding.UTF8.GetBytes("Not Found")
+        End If
+        Console.WriteLine(status & " " & target)
+        Dim head = Encoding.ASCII.GetBytes("HTTP/1.1 " & status & vbCrLf & "Content-Length: " & body.Length & vbCrLf & vbCrLf)
+        stream.Write(head, 0, head.Length)
+        stream.Write(body, 0, body.Length)
     End Sub
 
     ''' <summary>The body for that address, or Nothing for a 404.</summary>
