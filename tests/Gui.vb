@@ -35,7 +35,7 @@ Public Module Gui
                           done.Set()
                       End Try
                   End Sub)
-        If Not done.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("The UI step did not finish; a window is still waiting.")
+        If Not done.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("The UI step did not finish; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.GetType().Name & " " & f.Text)))
         failure?.Throw()
     End Sub
 
@@ -44,12 +44,27 @@ Public Module Gui
     Public Sub WhenShown(typeName As String, answer As Action(Of Form))
         Dim poll As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler poll.Tick, Sub()
-                                  Dim shown = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().Name = typeName AndAlso f.Visible)
+                                  Dim shown = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().Name = typeName AndAlso f.Visible AndAlso Not Answered.Contains(f))
                                   If shown Is Nothing Then Return
                                   poll.Dispose()
+                                  Answered.Add(shown)
+                                  ' A dialog's window is shown again for its next use.
+                                  AddHandler shown.FormClosed, Sub() Answered.Remove(shown)
                                   answer(shown)
                               End Sub
         poll.Start()
+    End Sub
+
+    Private ReadOnly Answered As New HashSet(Of Form)
+
+    ''' <summary>Pumps the UI thread's messages until the condition holds, for half a minute at most.</summary>
+    Public Sub WaitFor(condition As Func(Of Boolean))
+        Dim clock = Stopwatch.StartNew()
+        While Not condition()
+            Assert.True(clock.Elapsed.TotalSeconds < 30, "Waited half a minute in vain.")
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
     End Sub
 
     ''' <summary>Answers the next message box with that button, and keeps its text.</summary>

@@ -12,6 +12,7 @@ Public NotInheritable Class StandInServer
     Public ReadOnly Address As String
     Public ReadOnly VersionFile As String = Path.GetTempFileName()
     Public ReadOnly Server As Process
+    Public ReadOnly UpdaterFile As String
 
     Private Sub New()
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
@@ -20,9 +21,9 @@ Public NotInheritable Class StandInServer
         probe.Stop()
         Address = "http://127.0.0.1:" & port
         Dim here = AppDomain.CurrentDomain.BaseDirectory
-        Dim updater = Path.Combine(Path.GetTempPath(), "StandInUpdate-" & port & ".exe")
-        File.Copy(Path.Combine(here, "Update.exe"), updater, True)
-        Server = Process.Start(New ProcessStartInfo("mono", String.Join(" ", {Path.Combine(here, "TVMazeServer.exe"), port, Path.Combine(here, "shows.json"), VersionFile, updater})) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        UpdaterFile = Path.Combine(Path.GetTempPath(), "StandInUpdate-" & port & ".exe")
+        File.Copy(Path.Combine(here, "Update.exe"), UpdaterFile, True)
+        Server = Process.Start(New ProcessStartInfo("mono", String.Join(" ", {Path.Combine(here, "TVMazeServer.exe"), port, Path.Combine(here, "shows.json"), VersionFile, UpdaterFile})) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Server.StandardOutput.ReadLine()
     End Sub
 End Class

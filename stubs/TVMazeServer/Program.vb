@@ -36,14 +36,18 @@ Module Program
         Using client
             Dim stream = client.GetStream()
             Dim reader As New StreamReader(stream, Encoding.ASCII)
-            Do
-                Dim requestLine = reader.ReadLine()
-                ' The headers are read and ignored.
-                While Not String.IsNullOrEmpty(reader.ReadLine())
-                End While
-                If requestLine Is Nothing Then Return
-                Respond(stream, requestLine.Split(" "c)(1))
-            Loop
+            Try
+                Do
+                    Dim requestLine = reader.ReadLine()
+                    ' The headers are read and ignored.
+                    While Not String.IsNullOrEmpty(reader.ReadLine())
+                    End While
+                    If requestLine Is Nothing Then Return
+                    Respond(stream, requestLine.Split(" "c)(1))
+                Loop
+            Catch ex As IOException
+                ' The client has closed the connection.
+            End Try
         End Using
     End Sub
 
