@@ -32,6 +32,11 @@ Public Module Gui
                       Catch ex As Exception
                           failure = ExceptionDispatchInfo.Capture(ex)
                       Finally
+                          ' A window that was awaited in vain is not answered in a later step.
+                          For Each poll In Polls.ToList()
+                              poll.Dispose()
+                          Next
+                          Polls.Clear()
                           done.Set()
                       End Try
                   End Sub)
@@ -43,6 +48,7 @@ Public Module Gui
     ''' answer. Call it inside Run, before the step that opens the window.</summary>
     Public Sub WhenShown(typeName As String, answer As Action(Of Form))
         Dim poll As New Windows.Forms.Timer With {.Interval = 50}
+        Polls.Add(poll)
         AddHandler poll.Tick, Sub()
                                   Dim shown = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().Name = typeName AndAlso f.Visible AndAlso Not Answered.Contains(f))
                                   If shown Is Nothing Then Return
@@ -56,6 +62,7 @@ Public Module Gui
     End Sub
 
     Private ReadOnly Answered As New HashSet(Of Form)
+    Private ReadOnly Polls As New List(Of Windows.Forms.Timer)
 
     ''' <summary>Pumps the UI thread's messages until the condition holds, for half a minute at most.</summary>
     Public Sub WaitFor(condition As Func(Of Boolean))
