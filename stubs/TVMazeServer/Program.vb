@@ -86,12 +86,13 @@ Module Program
                 If address.AbsolutePath = "/update/Update.exe" Then Return File.ReadAllBytes(UpdaterFile)
             Case "127.0.0.1"
                 If address.AbsolutePath = "/singlesearch/shows" Then
-                    Dim show = If(query.ContainsKey("q"), FindShow(query("q")), Nothing)
+                    Dim name As String = Nothing
+                    Dim show = If(query.TryGetValue("q", name), FindShow(name), Nothing)
                     If show IsNot Nothing Then Return Json(New JObject(New JProperty("id", show("id")), New JProperty("name", show("name"))))
                 ElseIf parts.Length = 3 AndAlso parts(0) = "shows" AndAlso parts(2) = "episodebynumber" Then
                     Dim show = Shows.FirstOrDefault(Function(s) s("id").ToString() = parts(1))
-                    Dim season, number As Integer
-                    If show IsNot Nothing AndAlso query.ContainsKey("season") AndAlso query.ContainsKey("number") AndAlso Integer.TryParse(query("season"), season) AndAlso Integer.TryParse(query("number"), number) Then
+                    Dim seasonText As String = Nothing, numberText As String = Nothing, season, number As Integer
+                    If show IsNot Nothing AndAlso query.TryGetValue("season", seasonText) AndAlso query.TryGetValue("number", numberText) AndAlso Integer.TryParse(seasonText, season) AndAlso Integer.TryParse(numberText, number) Then
                         Dim episode = show("episodes").FirstOrDefault(Function(e) CInt(e("season")) = season AndAlso CInt(e("number")) = number)
                         If episode IsNot Nothing Then Return Json(episode)
                     End If
