@@ -204,6 +204,7 @@ CheckErr:
                         item.SubItems.Add(ProgramLanguage.GetTvInfoNoInfo) 'No info on the File
                         item.SubItems.Add(item.Text)
                     End If
+                    ErrMsg = ""
                     Continue For
 
                 ElseIf CheckForInternetConnection() = False And

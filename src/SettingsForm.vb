@@ -389,7 +389,7 @@ Public Class SettingsForm
         ' and does not set it.
         If Changed = True Then
             ' The new instance is started before this one exits, so both run briefly.
-            System.Diagnostics.Process.Start(appPath + "\TVShowRenamer.exe")
+            System.Diagnostics.Process.Start(Application.ExecutablePath)
             Application.Exit()
         End If
 

@@ -63,36 +63,67 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub AnotherLanguageIsSavedAndTheProgramRestartsInIt()
-        Gui.Run(Sub()
-                    Dim main = Start()
-                    InSettings(main, Sub(settings) settings.ChooseLangBox.Text = "Danish")
-                    Gui.WaitFor(Function() main.IsDisposed)
-                End Sub)
-        Assert.Equal({"Dansk", "1", "Normal Tema"}, {Saved("Language"), Saved("Language Index"), Saved("Theme Chosen")})
-        StopRestartedProgram()
-        Gui.Run(Sub()
-                    Dim main = Start()
-                    Assert.Equal({"Åben Filer", "Åben Mappe", "Omdøb Filer"}, {main.BtnOpenFiles.Text, main.BtnOpenFolder.Text, main.BtnRename.Text})
-                End Sub)
+        ' Ok restarts the running program's own file, so here the program runs as its own process
+        ' and is worked with the mouse (xdotool), as a person would.
+        Dim first = Process.Start(New ProcessStartInfo("mono", "TVShowRenamer.exe") With {.WorkingDirectory = AppFolder, .UseShellExecute = False})
+        Try
+            Dim menu = WaitForWindow("MenuStrip1")
+            Press(menu, 20, 12) ' Files
+            Press(menu, 77, 39) ' Settings
+            WaitForWindow("T:R:S - Settings")
+            Dim language = WaitForWindow("English")
+            Press(language, 148, 12) ' opens the list
+            Press(language, 30, 31) ' Danish
+            Press(WaitForWindow("Ok"), 50, 14)
+            ' The program's window is back, in Danish, and stays.
+            WaitForWindow("Ryd Liste")
+            Threading.Thread.Sleep(3000)
+            Assert.Equal({"Dansk", "1", "Normal Tema"}, {Saved("Language"), Saved("Language Index"), Saved("Theme Chosen")})
+            StopRestartedProgram(first.Id)
+        Finally
+            ' Under Mono the old process keeps running after its windows close.
+            first.Kill()
+        End Try
     End Sub
 
-    ''' <summary>Waits for the program's new instance that Ok started, and ends it.</summary>
-    Private Sub StopRestartedProgram()
+    ''' <summary>Runs xdotool on the test display and returns what it printed.</summary>
+    Private Function XDo(arguments As String) As String
+        Dim tool = Process.Start(New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim printed = tool.StandardOutput.ReadToEnd()
+        tool.WaitForExit()
+        Return printed
+    End Function
+
+    ''' <summary>The X window of a window or control with that text, once there is one.</summary>
+    Private Function WaitForWindow(text As String) As String
         Dim clock = Stopwatch.StartNew()
         Do
-            For Each instance In Directory.GetDirectories("/proc").Where(Function(d) IsNumeric(Path.GetFileName(d)))
-                Dim commandLine = ""
-                Try
-                    commandLine = File.ReadAllText(Path.Combine(instance, "cmdline"))
-                Catch ex As IOException
-                End Try
-                If commandLine.Contains("TVShowRenamer.exe") Then
-                    Process.GetProcessById(CInt(Path.GetFileName(instance))).Kill()
-                    Return
-                End If
-            Next
+            Dim found = XDo("search --onlyvisible --name ""^" & text & "$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            If found.Any() Then Return found.First()
             Threading.Thread.Sleep(100)
         Loop While clock.Elapsed.TotalSeconds < 30
+        Assert.Fail("No window """ & text & """ came up.")
+        Return Nothing
+    End Function
+
+    ''' <summary>Presses and releases the left mouse button at that point of the window.</summary>
+    Private Sub Press(window As String, x As Integer, y As Integer)
+        XDo("mousemove --window " & window & " " & x & " " & y & " mousedown 1 sleep 0.3 mouseup 1 sleep 0.5")
+    End Sub
+
+    ''' <summary>Ends the program's new instance that Ok started, which must be running.</summary>
+    Private Sub StopRestartedProgram(firstId As Integer)
+        For Each instance In Directory.GetDirectories("/proc").Where(Function(d) IsNumeric(Path.GetFileName(d)) AndAlso CInt(Path.GetFileName(d)) <> firstId)
+            Dim commandLine = ""
+            Try
+                commandLine = File.ReadAllText(Path.Combine(instance, "cmdline"))
+            Catch ex As IOException
+            End Try
+            If commandLine.Contains("TVShowRenamer.exe") Then
+                Process.GetProcessById(CInt(Path.GetFileName(instance))).Kill()
+                Return
+            End If
+        Next
         Assert.Fail("The program was not started again.")
     End Sub
 

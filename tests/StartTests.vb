@@ -28,14 +28,14 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub OpenFilesNamesTheChosenFiles()
-        Episodes("Show.Name.S01E01.mkv", "The.Long.Road.S04E12.avi")
+    Public Sub OpenFilesNamesTheChosenFilesAlsoAfterAnUnknownShow()
+        Episodes("Unknown.Show.S01E01.mkv", "Show.Name.S01E01.mkv", "The.Long.Road.S04E12.avi")
         Setting("Open Files Path", Folder)
         Gui.Run(Sub()
                     Dim main = Start()
-                    Gui.ChooseFiles(main.OpenFileDialog1, "Show.Name.S01E01.mkv", "The.Long.Road.S04E12.avi")
+                    Gui.ChooseFiles(main.OpenFileDialog1, "Unknown.Show.S01E01.mkv", "Show.Name.S01E01.mkv", "The.Long.Road.S04E12.avi")
                     main.BtnOpenFiles.PerformClick()
-                    Assert.Equal({"Show.Name.S01E01 > Show Name - S01E01 - Pilot", "The.Long.Road.S04E12 > The Long Road - S04E12 - Crossroads"}, Rows(main))
+                    Assert.Equal({"Show.Name.S01E01 > Show Name - S01E01 - Pilot", "The.Long.Road.S04E12 > The Long Road - S04E12 - Crossroads", "Unknown.Show.S01E01 > Show / Episode Don't Exsist in TVMAZE DB!"}, Rows(main))
                     Assert.Equal("AVI Files | 1", main.FileCountAVI.Text)
                 End Sub)
     End Sub
