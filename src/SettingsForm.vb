@@ -6,7 +6,6 @@ Public Class SettingsForm
     Private ProgramLangName As String
     Private ThemeName As String
 
-    Dim appPath As String = Application.StartupPath
     Dim ProgramLangIndex As Integer
     Dim ProgramThemeIndex As Integer
     Dim Changed As Boolean
