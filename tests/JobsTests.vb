@@ -43,7 +43,7 @@ Public Class JobsTests
                 End Sub)
         Assert.Equal({"Subtitle language : [ Danish [DA] ] has allready been chosen for another SRT file"}, warnings)
         Assert.Equal({"Show Name - S01E01 - Pilot-[DA].srt", "Show Name - S01E01 - Pilot-[ENG].srt", "Show Name - S01E01 - Pilot.mkv", "Show Name - S01E02 - Episode Title.srt", "Show.Name.S01E01.sv.srt"},
-                     Directory.GetFiles(Folder).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n, StringComparer.Ordinal))
+                     FileNames(Folder))
     End Sub
 
     <Fact>
@@ -130,8 +130,8 @@ Public Class JobsTests
                     Assert.Empty(main.FileList.Items)
                     Assert.True(main.BtnOpenFolder.Enabled)
                 End Sub)
-        Assert.Equal({"Show Name - S01E02 - Episode Title.mkv"}, Directory.GetFiles(Target).Select(AddressOf Path.GetFileName))
-        Assert.Equal({"The Long Road - S04E12 - Crossroads.mkv"}, Directory.GetFiles(Folder).Select(AddressOf Path.GetFileName))
+        Assert.Equal({"Show Name - S01E02 - Episode Title.mkv"}, FileNames(Target))
+        Assert.Equal({"The Long Road - S04E12 - Crossroads.mkv"}, FileNames(Folder))
     End Sub
 
     <Fact>
@@ -142,7 +142,7 @@ Public Class JobsTests
         Directory.CreateDirectory(Target)
         File.WriteAllLines(AutoMoveFile, {"Show Name#" & Target})
         Gui.Run(Sub() RenameAndMove(Start()))
-        Assert.Equal({"Show Name - S01E02 - Episode Title.mkv"}, Directory.GetFiles(Target).Select(AddressOf Path.GetFileName))
+        Assert.Equal({"Show Name - S01E02 - Episode Title.mkv"}, FileNames(Target))
         Assert.False(Directory.Exists(Folder))
     End Sub
 
@@ -163,7 +163,7 @@ Public Class JobsTests
                     Assert.All({main.FilesLoadedFromDirChkBox, main.FilesRenamedChkBox, main.AutoMoveListStartetChkBox, main.AllFilesMovedChkBox, main.ListClearedChkBox}, Sub(box) Assert.True(box.Checked, box.Text))
                     Assert.Empty(main.FileList.Items)
                 End Sub)
-        Assert.Equal({"Show Name - S01E02 - Episode Title.mkv"}, Directory.GetFiles(Target).Select(AddressOf Path.GetFileName))
+        Assert.Equal({"Show Name - S01E02 - Episode Title.mkv"}, FileNames(Target))
     End Sub
 
     Private Sub Drop(main As MainForm, ParamArray paths As String())

@@ -99,6 +99,11 @@ Public MustInherit Class ProgramTest
         Next
     End Sub
 
+    ''' <summary>The names of the files in a folder, in ordinal order.</summary>
+    Protected Function FileNames(folderPath As String) As String()
+        Return Directory.GetFiles(folderPath).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray()
+    End Function
+
     ''' <summary>Starts the program as My.Application does: its main window is shown.</summary>
     Protected Function Start() As MainForm
         Dim main = Global.TVShowRenamer.My.MyProject.Forms.MainForm

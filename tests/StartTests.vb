@@ -50,7 +50,7 @@ Public Class StartTests
                     main.BtnRename.PerformClick()
                     Assert.Equal({"Renamed [OK]", ""}, main.FileList.Items.Cast(Of ListViewItem)().Select(Function(row) row.SubItems(4).Text))
                 End Sub)
-        Assert.Equal({"Show Name - S01E01 - Pilot.mkv", "Show.Name.S01E02.mkv"}, Directory.GetFiles(Folder).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n))
+        Assert.Equal({"Show Name - S01E01 - Pilot.mkv", "Show.Name.S01E02.mkv"}, FileNames(Folder))
     End Sub
 
     <Fact>
