@@ -63,7 +63,7 @@ Public Class AboutForm
         End If
 
         If BtnVersionCheck.Text = ProgramLanguage.BtnVerCheckNew Then
-            If FileToDownload <> "" AndAlso FileToDownload.StartsWith("http://") Then
+            If FileToDownload <> "" AndAlso FileToDownload.StartsWith("http://") AndAlso Not BackgroundWorker1.IsBusy Then
                 FileNameOnly = FileToDownload.Split("/")(FileToDownload.Split("/").Length - 1)
                 whereToSave = appPath & "\" & FileNameOnly
                 BackgroundWorker1.RunWorkerAsync()
@@ -90,30 +90,34 @@ Public Class AboutForm
 
         Dim outFile As New FileStream(whereToSave, FileMode.Create)
 
-        Dim totalDownloadCount As Integer
+        Dim totalDownloadCount As Long
         Dim timer As New Stopwatch
         Dim speed As Double = -1
         Dim count As Integer = 0
-        While True
-            If BackgroundWorker1.CancellationPending Then Exit While
-            timer.Start()
-            Dim buffer(4095) As Byte
-            Dim byteSize As Integer = response.GetResponseStream.Read(buffer, 0, 4096)
-            totalDownloadCount += byteSize
-            Dim percent As Int16 = CInt(totalDownloadCount * 100 / length)
+        Try
+            While True
+                If BackgroundWorker1.CancellationPending Then Exit While
+                timer.Start()
+                Dim buffer(4095) As Byte
+                Dim byteSize As Integer = response.GetResponseStream.Read(buffer, 0, 4096)
+                totalDownloadCount += byteSize
+                ' A server that sends no length gives -1, and then no percent is known.
+                Dim percent As Int16 = If(length > 0, CInt(totalDownloadCount * 100 / length), 0)
 
-            If byteSize = 0 Then Exit While
-            outFile.Write(buffer, 0, byteSize)
-            timer.Stop()
-            count += 1
-            If count >= 5 Then
-                speed = (4096 * 5) / ((timer.ElapsedMilliseconds / 1000))
-                timer.Reset()
-                count = 0
-            End If
-        End While
-        response.GetResponseStream.Close()
-        outFile.Close()
+                If byteSize = 0 Then Exit While
+                outFile.Write(buffer, 0, byteSize)
+                timer.Stop()
+                count += 1
+                If count >= 5 Then
+                    speed = (4096 * 5) / ((timer.ElapsedMilliseconds / 1000))
+                    timer.Reset()
+                    count = 0
+                End If
+            End While
+        Finally
+            response.GetResponseStream.Close()
+            outFile.Close()
+        End Try
         If BackgroundWorker1.CancellationPending Then
             File.Delete(whereToSave)
             Dim downloadcompletehandler As DownloadCompleteSafe = AddressOf DownloadComplete

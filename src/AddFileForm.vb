@@ -67,11 +67,12 @@ Public Class AddFileForm
         BtnFilePath.Enabled = True
 
         If File.Exists(appPath & "\AutoMove.txt") Then
-            ' Each line is read as "title#path". Only the first two '#'-separated parts are used,
-            ' so a title or path containing '#' would be split wrongly.
+            ' Each line is read as "title#path", split at the first '#' only, so a path may hold
+            ' '#'. A line without '#' is passed over.
             Dim line() As String = File.ReadAllLines(appPath & "\AutoMove.txt")
             For Each itm In line
-                Dim arr() As String = itm.Split(New Char() {"#"c})
+                Dim arr() As String = itm.Split(New Char() {"#"c}, 2)
+                If arr.Length < 2 Then Continue For
                 Dim lvi = New ListViewItem(arr(0))
                 lvi.SubItems.Add(arr(1))
                 AutoMoveList.Items.Add(lvi)
@@ -101,8 +102,9 @@ Public Class AddFileForm
 
         If MainForm.InMoveList.Text = "Edit" Then ''' this is used when it comes from the MainForm's AutoMove.
             BtnFilePath.Enabled = False
-            BtnEdit.Enabled = True
-            BtnDelete.Enabled = True
+            ' As in AutomoveList_ItemSelectionChanged, Edit and Delete wait for a selected item.
+            BtnEdit.Enabled = AutoMoveList.SelectedItems.Count > 0
+            BtnDelete.Enabled = AutoMoveList.SelectedItems.Count > 0
             AutoMoveList.Enabled = True
             ' Resets the shared flag so the next opening does not come up in edit state again.
             MainForm.InMoveList.Text = "[?]" ''' resetting.
@@ -242,16 +244,20 @@ Public Class AddFileForm
 
     Private Sub BtnNewPath_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnNewPath.Click
         If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim str As String = appPath & "\AutoMove.txt"
-            Dim file As New StreamWriter(str)
-            MoveTo = FolderBrowserDialog1.SelectedPath
-            AutoMoveList.Items.Add(TvShowColTxt)
-            For Each col As ListViewItem In AutoMoveList.Items
-                col.SubItems.Add(MoveTo)
-                file.WriteLine(col.Text & "#" & col.SubItems(1).Text)
-            Next
-            file.Close()
-            ResetEdit()
+            If FolderBrowserDialog1.SelectedPath = FilePath.Text Then
+                MessageBox.Show(ProgramLanguage.NotTheSameFolder, ProgramLanguage.MsgBoxWarning, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Else '' the new path is not the same as the drive path ok.
+                Dim str As String = appPath & "\AutoMove.txt"
+                Dim file As New StreamWriter(str)
+                MoveTo = FolderBrowserDialog1.SelectedPath
+                AutoMoveList.Items.Add(TvShowColTxt)
+                For Each col As ListViewItem In AutoMoveList.Items
+                    col.SubItems.Add(MoveTo)
+                    file.WriteLine(col.Text & "#" & col.SubItems(1).Text)
+                Next
+                file.Close()
+                ResetEdit()
+            End If
         End If
         ColAutoMoveList()
     End Sub

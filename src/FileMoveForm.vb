@@ -3,7 +3,7 @@ Public Class FileMoveForm
 #Region "Load Ini"
     Public Sub LoadDirIni()
         Dim IniFile As New IniFile()
-        IniFile.Load("Settings.ini")
+        IniFile.Load(Application.StartupPath & "\Settings.ini")
         ' The delete-folder flag is read from the fourth section by zero-based index, so
         ' reordering sections in Settings.ini changes which one is read.
         IniFile.Sections(3).Keys("Delete Folder").TryParseValue(DelDir)
@@ -113,17 +113,25 @@ Public Class FileMoveForm
             MoveFromLabel.Text = ProgramLanguage.MoveFromLabelTxT2 & FromPath
             MoveToLabel.Text = ProgramLanguage.MoveToLabelTxT2 & Topic
 
-            CopyFileWithBar.DoCopy(FPath, ToPath) ' move module with progressbar, see CopyFileWithBar
+            ' A file that can't be copied or deleted is marked as failed, its folder is not
+            ' deleted, and the move goes on with the next file.
+            Try
+                CopyFileWithBar.DoCopy(FPath, ToPath) ' move module with progressbar, see CopyFileWithBar
 
-            FileCountLabel.Text = ProgramLanguage.FileCountLabelTxT2 & " [ " & Count.ToString & " / " & MainForm.MoveList.Items.Count.ToString & " ]"
-            ' With folder deletion on, source files stay here and are removed with their folders
-            ' after the loop.
-            If DelDir = False Then
-                DeleteFile(FPath) 'remove file from original folder
-            End If
+                FileCountLabel.Text = ProgramLanguage.FileCountLabelTxT2 & " [ " & Count.ToString & " / " & MainForm.MoveList.Items.Count.ToString & " ]"
+                ' With folder deletion on, source files stay here and are removed with their folders
+                ' after the loop.
+                If DelDir = False Then
+                    DeleteFile(FPath) 'remove file from original folder
+                End If
 
-            MainForm.MoveList.Items(i).SubItems(4).Text = ProgramLanguage.OKStatusTxT
-            MainForm.MoveList.Items(i).ForeColor = MainForm.SuccessfulColor
+                MainForm.MoveList.Items(i).SubItems(4).Text = ProgramLanguage.OKStatusTxT
+                MainForm.MoveList.Items(i).ForeColor = MainForm.SuccessfulColor
+            Catch ex As Exception
+                DirToDelete.Items.Remove(FromPath)
+                MainForm.MoveList.Items(i).SubItems(4).Text = ProgramLanguage.ErrorTxT
+                MainForm.MoveList.Items(i).ForeColor = MainForm.ErrorCodeColor
+            End Try
             MainForm.MoveListColSize()
             ' Maximum is set before Value because a Value above Maximum throws; the default of 100
             ' would fail on longer lists.

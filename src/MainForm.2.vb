@@ -427,9 +427,8 @@ Partial Public Class MainForm
         ' The file is read as UTF-8. It has to be written with the same encoding for non-ASCII
         ' values to load unchanged.
         Dim Config = New IniFile(New IniOptions With {.Encoding = System.Text.Encoding.UTF8})
-        ' The relative path resolves against the process's current directory, which is not
-        ' necessarily the folder of the executable.
-        Config.Load("Settings.ini")
+        ' Settings.ini is read from the program's own folder, whatever the current directory.
+        Config.Load(appPath & "\Settings.ini")
 
         ' This picks the settings section by position, not by name. The file must hold at least
         ' two sections, with the settings in the second (index 1), or this lookup fails.

@@ -20,10 +20,10 @@ Partial Public Class MainForm
         }
 
         Dim ini = New IniFile(options)
-        ' The relative path resolves against the current working directory. The sections below are
+        ' Settings.ini is read from the program's own folder. The sections below are
         ' read by position, not by name, so reordering sections in Settings.ini shifts every
         ' setting. A missing section or key throws instead of falling back to a default.
-        ini.Load("Settings.ini")
+        ini.Load(appPath & "\Settings.ini")
 
         ' Ini rules
 
@@ -153,13 +153,13 @@ Partial Public Class MainForm
             TVMazeEpisodeTitle = CStr(JObject.Parse(sReadData)("name"))
 
         Catch ex As Exception
-            ' Only a failure whose message is exactly this English text marks the file as failed.
-            ' Any other exception is swallowed here, which leaves ErrMsg empty and
-            ' TVMazeEpisodeTitle still holding its earlier value.
+            ' A 404 means no such episode. Any other failure is stored as its full text, as in
+            ' GetId, so the file is not named with an earlier file's episode title.
             If ex.Message = "The remote server returned an error: (404) Not Found." Then
                 ErrMsg = "Error"
                 Return
             Else
+                ErrMsg = ex.ToString()
             End If
         End Try
 
@@ -286,8 +286,6 @@ Partial Public Class MainForm
             SeasonWithoutZero = "s9"
             TVMazeSeason = "09"
         ElseIf (SearchSeason.Contains("S10")) Then
-            ' From season 10 upward SeasonWithoutZero is not assigned, so it keeps whatever an
-            ' earlier match left in it.
             Season = "S10"
             TVMazeSeason = "10"
         ElseIf (SearchSeason.Contains("s10")) Then
@@ -474,6 +472,8 @@ Partial Public Class MainForm
             Season = "s40"
             TVMazeSeason = "40"
         End If
+        ' From season 10 upward there is no leading zero to drop.
+        If Val(TVMazeSeason) >= 10 Then SeasonWithoutZero = Season
 
     End Sub
 
@@ -556,8 +556,6 @@ Partial Public Class MainForm
             EpisodeWithoutZero = "e9"
             TVMazeEpisode = "09"
         ElseIf (SearchEpisode.Contains("E10")) Then
-            ' From episode 10 upward EpisodeWithoutZero is not assigned, so it keeps whatever an
-            ' earlier match left in it.
             Episode = "E10"
             TVMazeEpisode = "10"
         ElseIf (SearchEpisode.Contains("e10")) Then
@@ -744,6 +742,8 @@ Partial Public Class MainForm
             Episode = "e40"
             TVMazeEpisode = "40"
         End If
+        ' From episode 10 upward there is no leading zero to drop.
+        If Val(TVMazeEpisode) >= 10 Then EpisodeWithoutZero = Episode
 
     End Sub
 

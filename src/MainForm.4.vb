@@ -13,9 +13,10 @@ Partial Public Class MainForm
         OfflineCheck = False
 
         For Each item As ListViewItem In FileList.Items
-            ' Rows already named (checked) or coloured as done or failed are skipped, so repeated
-            ' calls never append a second set of columns to the same row.
-            If item.ForeColor = SuccessfulColor Or item.ForeColor = ErrorCodeColor Or item.Checked = True Then
+            ' Rows already named (checked), coloured as done or failed, or given their columns
+            ' by an earlier call are skipped, so repeated calls never append a second set of
+            ' columns to the same row or read it from a newer file's name.
+            If item.ForeColor = SuccessfulColor Or item.ForeColor = ErrorCodeColor Or item.Checked = True Or item.SubItems.Count > 1 Then
                 Continue For
             End If
 
@@ -101,14 +102,14 @@ FindTitle:
                     GoTo CheckErr
                 End If
 
-                ' Every zero is removed, not only a leading one, and only when ShowZero is off.
-                ' For example, "S01" becomes "S1".
+                ' Only when ShowZero is off, the forms without a leading zero from GetSeason and
+                ' GetEpisode are used. For example, "S01" becomes "S1" and "S10" stays.
                 If Season.Contains("0") And ShowZero = False Then
-                    Season = Season.Replace("0", "")
+                    Season = SeasonWithoutZero
                 End If
 
                 If Episode.Contains("0") And ShowZero = False Then
-                    Episode = Episode.Replace("0", "")
+                    Episode = EpisodeWithoutZero
                 End If
 
                 Season = Season.ToUpper()
@@ -164,6 +165,7 @@ FindTitle:
                         item.SubItems.Add("")
                         item.SubItems.Add(ReadName)
                         item.SubItems.Add(TVMazeEpisode)
+                        ShowListArr.Add(ReadName & TVMazeEpisode & FileExt)
                     Else
                         item.SubItems.Add("")
                         item.SubItems.Add("")
@@ -240,11 +242,6 @@ CheckErr:
             TVName.Items.Add(ProgramLanguage.GetTvInfoOffline)
         End If
 
-        ' This runs after the loop, so only the last file's extension and name are used.
-        If ShowSRTFiles = True And FileExt = ".srt" Then
-            ShowListArr.Add(ReadName & TVMazeEpisode & FileExt)
-        End If
-
     End Sub
 
     Public Sub ClearPrg()
@@ -287,11 +284,11 @@ CheckErr:
         If CheckForInternetConnection() = True Then
             OnOff = ProgramLanguage.NetStatusOnline
             Me.Text = "T:S:R [Tv Show Renamer] v." & SystemVersion &
-                " - [Status : " & OnOff & "]"
+                " - [" & ProgramLanguage.FormStatus & " : " & OnOff & "]"
         Else
             OnOff = ProgramLanguage.NetStatusOffline
             Me.Text = "T:S:R [Tv Show Renamer] v." & SystemVersion &
-                " - [Status : " & OnOff & "]"
+                " - [" & ProgramLanguage.FormStatus & " : " & OnOff & "]"
         End If
 
         If ActivateAutoRename = True Then
@@ -321,13 +318,15 @@ CheckErr:
             Dim sr As New StreamReader(appPath & "\AutoMove.txt")
 
             Do Until sr.EndOfStream
-                ' Each line must be "show#path". A line without '#' makes values(1) throw, and any
-                ' text after a second '#' is dropped.
-                Dim values() As String = sr.ReadLine.Split("#")
+                ' Each line is "show#path", split at the first '#' only, so a path may hold '#'. A
+                ' line without '#' is passed over.
+                Dim values() As String = sr.ReadLine.Split(New Char() {"#"c}, 2)
                 ' The two list boxes stay parallel by index. The search routines use that index to
                 ' pair a show with its folder.
-                AutoMoveList.Items.Add(values(0))
-                AutoMovePath.Items.Add(values(1))
+                If values.Length > 1 Then
+                    AutoMoveList.Items.Add(values(0))
+                    AutoMovePath.Items.Add(values(1))
+                End If
             Loop
             sr.Close()
 
@@ -446,8 +445,8 @@ CheckErr:
 
             If ShowSRTFiles = True Then
 
-                ' The extension check is case-sensitive, so ".MKV" files are never picked up here.
-                If dra.Extension = ".mkv" Or dra.Extension = ".avi" Or dra.Extension = ".mp4" Or dra.Extension = ".srt" Then
+                ' The extension check ignores case, so ".MKV" files are picked up too.
+                If dra.Extension.ToLower() = ".mkv" Or dra.Extension.ToLower() = ".avi" Or dra.Extension.ToLower() = ".mp4" Or dra.Extension.ToLower() = ".srt" Then
 
                     FileExt = dra.Extension
                     FilePath = dra.DirectoryName
@@ -517,7 +516,7 @@ CheckErr:
 
             Else
 
-                If dra.Extension = ".mkv" Or dra.Extension = ".avi" Or dra.Extension = ".mp4" Then
+                If dra.Extension.ToLower() = ".mkv" Or dra.Extension.ToLower() = ".avi" Or dra.Extension.ToLower() = ".mp4" Then
 
                     FileExt = dra.Extension
                     FilePath = dra.DirectoryName

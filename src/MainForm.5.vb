@@ -29,18 +29,18 @@ Partial Public Class MainForm
                 ' ShowSRTFiles decides whether .srt files are accepted. The branch below repeats
                 ' the same steps with .srt added to the allowed extensions.
                 If ShowSRTFiles = True Then
-                    If IO.Directory.Exists(SingleDirectory) Then
+                    If IO.Directory.Exists(files(count)) Then
                         ' Every file under the dropped folder and all its subfolders is visited.
                         ' The extension test below picks the video and subtitle files.
                         For Each file In My.Computer.FileSystem.GetFiles(files(count), FileIO.SearchOption.SearchAllSubDirectories, "*.*")
-                            If My.Computer.FileSystem.GetFileInfo(file).Extension = ".mkv" Or My.Computer.FileSystem.GetFileInfo(file).Extension = ".avi" Or My.Computer.FileSystem.GetFileInfo(file).Extension = ".mp4" Or My.Computer.FileSystem.GetFileInfo(file).Extension = ".srt" Then
+                            If My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".mkv" Or My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".avi" Or My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".mp4" Or My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".srt" Then
                                 FilePath = Path.GetDirectoryName(file)
                                 lvwX.Text = System.IO.Path.GetFileNameWithoutExtension(file)
                                 FileExt = My.Computer.FileSystem.GetFileInfo(file).Extension
                                 For Each s As Object In FileList.Items
                                     If s.SubItems(0).Text.ToString.Equals(lvwX.Text) Then
                                         If s.SubItems(1).Text.ToString.Equals(FileExt) Then
-                                            GoTo SkipError2
+                                            GoTo SkipError3
                                         End If
                                     End If
                                 Next
@@ -67,7 +67,7 @@ Partial Public Class MainForm
                                         Me.Text = "T:S:R [Tv Show Renamer] v." + SystemVersion + " - [" + ProgramLanguage.FormStatus + " : " + OnOff + "] - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFileToList
                                         AddTxT = " - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFileToList
                                     Else
-                                        Me.Text = "T:S:R [Tv Show Renamer] v." + SystemVersion + " - [Status : " + OnOff + "] - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFilesToList
+                                        Me.Text = "T:S:R [Tv Show Renamer] v." + SystemVersion + " - [" + ProgramLanguage.FormStatus + " : " + OnOff + "] - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFilesToList
                                         AddTxT = " - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFilesToList
                                     End If
                                     ' FName, FilePath and FileExt must hold the current file
@@ -83,14 +83,14 @@ SkipError3:
                     Else
                         ' A dropped path that is not a folder is handled as one file. Only its own
                         ' extension is checked.
-                        If My.Computer.FileSystem.GetFileInfo(files(count)).Extension = ".mkv" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension = ".avi" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension = ".mp4" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension = ".srt" Then
+                        If My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".mkv" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".avi" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".mp4" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".srt" Then
                             FilePath = Path.GetDirectoryName(files(count))
                             lvwX.Text = System.IO.Path.GetFileNameWithoutExtension(files(count))
                             FileExt = My.Computer.FileSystem.GetFileInfo(files(count)).Extension
                             For Each s As Object In FileList.Items
                                 If s.SubItems(0).Text.ToString.Equals(lvwX.Text) Then
                                     If s.SubItems(1).Text.ToString.Equals(FileExt) Then
-                                        GoTo SkipError2
+                                        GoTo SkipError1
                                     End If
                                 End If
                             Next
@@ -116,18 +116,18 @@ SkipError3:
                         End If
                     End If
                 Else
-                    If IO.Directory.Exists(SingleDirectory) Then
+                    If IO.Directory.Exists(files(count)) Then
                         For Each file In My.Computer.FileSystem.GetFiles(files(count), FileIO.SearchOption.SearchAllSubDirectories, "*.*")
                             ' Without subtitle support, .srt files are ignored even when they sit
                             ' inside a dropped folder.
-                            If My.Computer.FileSystem.GetFileInfo(file).Extension = ".mkv" Or My.Computer.FileSystem.GetFileInfo(file).Extension = ".avi" Or My.Computer.FileSystem.GetFileInfo(file).Extension = ".mp4" Then
+                            If My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".mkv" Or My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".avi" Or My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".mp4" Then
                                 FilePath = Path.GetDirectoryName(file)
                                 lvwX.Text = System.IO.Path.GetFileNameWithoutExtension(file)
                                 FileExt = My.Computer.FileSystem.GetFileInfo(file).Extension
                                 For Each s As Object In FileList.Items
                                     If s.SubItems(0).Text.ToString.Equals(lvwX.Text) Then
                                         If s.SubItems(1).Text.ToString.Equals(FileExt) Then
-                                            GoTo SkipError2
+                                            GoTo SkipError4
                                         End If
                                     End If
                                 Next
@@ -154,14 +154,14 @@ SkipError3:
 SkipError4:
                         Next
                     Else
-                        If My.Computer.FileSystem.GetFileInfo(files(count)).Extension = ".mkv" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension = ".avi" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension = ".mp4" Then
+                        If My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".mkv" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".avi" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".mp4" Then
                             FilePath = Path.GetDirectoryName(files(count))
                             lvwX.Text = System.IO.Path.GetFileNameWithoutExtension(files(count))
                             FileExt = My.Computer.FileSystem.GetFileInfo(files(count)).Extension
                             For Each s As Object In FileList.Items
                                 If s.SubItems(0).Text.ToString.Equals(lvwX.Text) Then
                                     If s.SubItems(1).Text.ToString.Equals(FileExt) Then
-                                        GoTo SkipError2
+                                        GoTo SkipError1
                                     End If
                                 End If
                             Next
@@ -205,8 +205,7 @@ SkipError1:
             AddTxT = " - " + ProgramLanguage.AddTxTDoneAdding + ": " + DropFileCount.ToString + ProgramLanguage.AddTxTFilesToList
         End If
 SkipError2:
-        ' The counter is reset on every exit path, including the SkipError2 jump, so the next drop
-        ' starts its status text from zero.
+        ' The counter is reset here, so the next drop starts its status text from zero.
         DropFileCount = 0
         ' Count is an Integer, so comparing it with Nothing compares with 0. The program is
         ' cleared only when the list ended up empty after this drop.

@@ -24,10 +24,8 @@ Partial Public Class MainForm
                 For Each item In FileList.Items
                     If item.SubItems(0).Text.ToString.Equals(NewFileNam.Name) Then
                         If item.SubItems(1).Text.ToString.Equals(FileExt) Then
-                            ' A name and extension already in the list ends the whole pass.
-                            ' Control jumps to ResetCount, so the remaining selected files,
-                            ' ColSize and the final title text are skipped.
-                            GoTo ResetCount
+                            ' A name and extension already in the list skips only this file.
+                            GoTo NextFile
                         End If
                     End If
                 Next
@@ -60,6 +58,7 @@ Partial Public Class MainForm
                         GetTVInfo()
                     End If
                 End If
+NextFile:
             Next
             ColSize()
             If OpenFilesCount < 2 Then
@@ -70,8 +69,7 @@ Partial Public Class MainForm
                 AddTxT = " - " & ProgramLanguage.AddTxTDoneAdding & ": " & OpenFilesCount.ToString & ProgramLanguage.AddTxTFilesToList
             End If
 ResetCount:
-            ' The count is reset here so the next open starts from zero, including after the
-            ' duplicate jump.
+            ' The count is reset here so the next open starts from zero.
             OpenFilesCount = 0 'reset
             If FileList.Items.Count = 0 Then
                 ClearPrg()
@@ -188,9 +186,8 @@ ResetCount:
                 End If
                 FileList.Columns.Item(5).AutoResize(ColumnHeaderAutoResizeStyle.ColumnContent)
                 PrgsBar.Maximum = FileList.Items.Count
-                ' For example, with 4 rows Maximum is 4 and each step adds CInt(100 / 4) = 25. The
-                ' bar reaches Maximum on the first row.
-                PrgsBar.Increment(CInt(100 / FileList.Items.Count))
+                ' Maximum is the row count, so each row adds one step.
+                PrgsBar.Increment(1)
             Else
                 If FileList.Items(Cou).Checked = True And FileList.Items(Cou).SubItems(3).Text <> ProgramLanguage.GetTvInfoError _
                 And Not FileList.Items(Cou).ForeColor = SuccessfulColor Then
@@ -227,7 +224,7 @@ ResetCount:
                 End If
                 FileList.Columns.Item(4).AutoResize(ColumnHeaderAutoResizeStyle.ColumnContent)
                 PrgsBar.Maximum = FileList.Items.Count
-                PrgsBar.Increment(CInt(100 / FileList.Items.Count))
+                PrgsBar.Increment(1)
             End If
         Next
             ' The move button appears only when auto-move is on and at least one file was queued.

@@ -326,7 +326,7 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' The source folder column follows its content up to 265 pixels. The target folder column is
-    ''' at least 90 pixels, and the status column is at least 50.
+    ''' at least 90 and at most 265 pixels, and the status column is at least 50.
     ''' </summary>
     Public Sub MoveListColSize()
 
@@ -340,10 +340,10 @@ Partial Public Class MainForm
         End If
         If MoveList.Columns(3).Width < 90 Then
             MoveList.Columns(3).Width = 90
-        ElseIf MoveList.Columns(3).Width > 90 Then
-            MoveList.Columns(3).AutoResize(ColumnHeaderAutoResizeStyle.ColumnContent)
         ElseIf MoveList.Columns(3).Width > 265 Then
             MoveList.Columns(3).Width = 265
+        ElseIf MoveList.Columns(3).Width > 90 Then
+            MoveList.Columns(3).AutoResize(ColumnHeaderAutoResizeStyle.ColumnContent)
         End If
         If MoveList.Columns(4).Width < 50 Then
             MoveList.Columns(4).Width = 50
@@ -372,8 +372,8 @@ Partial Public Class MainForm
             PrgsBar.Width = 623 - SRTWidth
         Else
             Width = 918 - SRTWidth
-            FileList.Width = 974 - SRTWidth
-            MoveList.Width = 974 - SRTWidth
+            FileList.Width = 902 - SRTWidth
+            MoveList.Width = 902 - SRTWidth
             PrgsBar.Width = 400 - SRTWidth
         End If
 

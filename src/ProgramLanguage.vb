@@ -413,14 +413,25 @@ Public Class ProgramLanguage
         ProgramLanguage.FileCountLabelTxT2 = "Files moved"
         ProgramLanguage.OKStatusTxT = "File Moved!"
         FileMoveForm.BtnMove.Text = "Move files in list"
+        AutomaticRenamingForm.TaskListBox.Items.Add("Loading files from folder!")
+        AutomaticRenamingForm.TaskListBox.Items.Add("Renaming!")
+        AutomaticRenamingForm.TaskListBox.Items.Add("Switching to the Auto Move list!")
+        AutomaticRenamingForm.TaskListBox.Items.Add("Moving Files!")
+        AutomaticRenamingForm.TaskListBox.Items.Add("Clearing List!")
+        ProgramLanguage.OpenfolderTxT = "Files Loaded From Dir...................[OK]"
+        ProgramLanguage.RenamingTxT = "Files Renamed...........................[OK]"
+        ProgramLanguage.MovingTxT = "Auto Move List Startet..................[OK]"
+        ProgramLanguage.AllFilesMoveTxT = "All Files Moved.........................[OK]"
+        ProgramLanguage.ListClearedTxT = "List Cleared............................[OK]"
+        ProgramLanguage.AllDoneTxT = "DONE!...................................[OK]"
     End Sub
 #End Region
 
 #Region "Danish Language"
     ''' <summary>
     ''' Danish counterpart of EnglishLang, under the same rule that the help text and combo lists
-    ''' are appended to, never replaced. It also fills AutomaticRenamingForm's task list and sets
-    ''' the automatic-run status texts.
+    ''' are appended to, never replaced. Like EnglishLang, it also fills AutomaticRenamingForm's task
+    ''' list and sets the automatic-run status texts.
     ''' </summary>
     Public Shared Sub DanishLang()
         ProgramLanguage.FormStatus = "Status"
@@ -585,7 +596,7 @@ Public Class ProgramLanguage
         ProgramLanguage.Error1 = "1) Filen eksistere ikke"
         ProgramLanguage.Error2 = "2) Serveren er nede"
         AboutForm.BtnVersionCheck.Text = "Tjek for ny opdatering"
-        ProgramLanguage.BtnVerCheck = "Check for new update"
+        ProgramLanguage.BtnVerCheck = "Tjek for ny opdatering"
         ProgramLanguage.BtnVerCheckNew = "Ny opdatering!"
         AboutForm.BtnClose.Text = "Ok"
         PatchForm.Text = "T:R:S - Opdaterings Info"

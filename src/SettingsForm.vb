@@ -209,10 +209,12 @@ Public Class SettingsForm
 
     Private Sub ActivateAutomaticRenaming_CheckedChanged(sender As Object, e As EventArgs) Handles ActivateAutomaticRenaming.CheckedChanged
         If OpenFolderPath.Text = "" Then
-            ' Unchecking here re-enters this handler with the path still empty.
-            ActivateAutomaticRenaming.Checked = False
-            BtnFolderPath.Focus()
-            MsgBox(ProgramLanguage.ActivateAutoRunMsg)
+            ' Unchecking here re-enters this handler with the box off, which shows nothing.
+            If ActivateAutomaticRenaming.Checked Then
+                ActivateAutomaticRenaming.Checked = False
+                BtnFolderPath.Focus()
+                MsgBox(ProgramLanguage.ActivateAutoRunMsg)
+            End If
         Else
             ' Renaming on forces auto move on. Auto move off forces renaming off, so renaming
             ' never stays on without auto move.
@@ -321,7 +323,8 @@ Public Class SettingsForm
     End Sub
 
     Private Sub ST_TextChanged(sender As Object, e As EventArgs) Handles ST.TextChanged
-        ' Two spellings are accepted for this token, differing in letter case.
+        ' Two tokens are accepted, as the settings help text lists them: SU$ for an upper-case
+        ' season and sl$ for a lower-case one.
         If ST.Text = "" Or ST.Text = "SU$" Or ST.Text = "sl$" Then
             writeIni(File, "TV SHOW INFO", "Season", ST.Text)
         End If
@@ -358,9 +361,8 @@ Public Class SettingsForm
     End Sub
 
     Private Sub BtnOk_Click(sender As Object, e As EventArgs) Handles BtnOk.Click
-        ' Relative path, so it resolves against the current working directory, while the
-        ' per-control writes go to File under Application.StartupPath.
-        Settingsini.Load("Settings.ini")
+        ' The same file under Application.StartupPath that the per-control writes go to.
+        Settingsini.Load(File)
 
         If ThemeChanged = True Then
             ' Keys are addressed by position: section 2 holds theme name then theme index, section
@@ -382,7 +384,7 @@ Public Class SettingsForm
         End If
 
         ' Saved before the restart below, so the new process reads the new values.
-        Settingsini.Save("Settings.ini")
+        Settingsini.Save(File)
 
         ' Only Changed triggers a restart. A theme-only change is applied live through MainForm
         ' and does not set it.

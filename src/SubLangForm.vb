@@ -53,6 +53,8 @@ Public Class SubLangForm
         For Each MyItem As Object In My.Forms.MainForm.FileList.Items
             If MyItem.SubItems(3).Text.Equals(EpisodeTitle) And MyItem.SubItems(4).Text.Equals(SUBLangArr(1)) Then
                 MessageBox.Show(ProgramLanguage.SubLang & " : [ " & SplitSUB & " ] " & ProgramLanguage.HasAllReady, ProgramLanguage.MsgBox)
+                ' A language refused here is not written when the form closes.
+                ListClicked = False
                 Exit Sub
             End If
         Next
@@ -86,5 +88,7 @@ Public Class SubLangForm
         End If
         Me.SubLangSelected.Text = "[?]"
         LanguageBox.ClearSelected()
+        ' The form is shown again for the next row, which starts with no language clicked.
+        ListClicked = False
     End Sub
 End Class

@@ -19,6 +19,8 @@ Public Class JobsTests
                                              box.SelectedIndex = box.Items.IndexOf(language)
                                              Gui.Raise(box, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                                          Next
+                                         ' Closed by the user where no language was taken.
+                                         If window.Visible Then window.Close()
                                      End Sub)
         row.Focused = True
         Gui.Raise(main.FileList, "OnClick", EventArgs.Empty)
@@ -44,6 +46,36 @@ Public Class JobsTests
         Assert.Equal({"Subtitle language : [ Danish [DA] ] has allready been chosen for another SRT file"}, warnings)
         Assert.Equal({"Show Name - S01E01 - Pilot-[DA].srt", "Show Name - S01E01 - Pilot-[ENG].srt", "Show Name - S01E01 - Pilot.mkv", "Show Name - S01E02 - Episode Title.srt", "Show.Name.S01E01.sv.srt"},
                      FileNames(Folder))
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheLanguageWindowWithoutATakenLanguageLeavesTheRow()
+        Setting("Add SRT Files", "True")
+        Episodes("Show.Name.S01E01.srt", "Show.Name.S01E01.en.srt")
+        Gui.Run(Sub()
+                    Dim main = Start()
+                    OpenFolder(main)
+                    ChooseLanguage(main, Row(main, "Show.Name.S01E01", ".srt"), "Danish [DA]")
+                    Dim other = Row(main, "Show.Name.S01E01.en", ".srt")
+                    ChooseLanguage(main, other)
+                    Assert.Equal("No Language Selected!", other.SubItems(4).Text)
+                    Gui.AnswerMessage("OK")
+                    ChooseLanguage(main, other, "Danish [DA]")
+                    Assert.Equal("No Language Selected!", other.SubItems(4).Text)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASingleSubtitleIsRenamedWithoutALanguageAfterAFolderScan()
+        Setting("Add SRT Files", "True")
+        Setting("Scan Subdirectory", "True")
+        Episodes("Show.Name.S01E02.srt", "Extras/Show.Name.S01E02.nfo")
+        Gui.Run(Sub()
+                    Dim main = Start()
+                    OpenFolder(main)
+                    main.BtnRename.PerformClick()
+                End Sub)
+        Assert.Equal({"Show Name - S01E02 - Episode Title.srt"}, FileNames(Folder))
     End Sub
 
     <Fact>
@@ -86,6 +118,9 @@ Public Class JobsTests
                                                                     entry.Selected = True
                                                                     Gui.Raise(add.AutoMoveList, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                                                                 End Sub
+                                                     ' Edit waits for a show to be selected.
+                                                     add.BtnEdit.PerformClick()
+                                                     add.BtnEdit.PerformClick()
                                                      pick("Show Name")
                                                      add.BtnEdit.PerformClick()
                                                      add.NewPath.Text = Target
@@ -120,7 +155,7 @@ Public Class JobsTests
         Setting("Delete Folder", "False")
         Episodes("Show.Name.S01E02.mkv", "The.Long.Road.S04E12.mkv")
         Directory.CreateDirectory(Target)
-        File.WriteAllLines(AutoMoveFile, {"Show Name#" & Target})
+        File.WriteAllLines(AutoMoveFile, {"Show Name#" & Target, ""})
         Gui.Run(Sub()
                     Dim main = Start()
                     RenameAndMove(main)
@@ -132,6 +167,23 @@ Public Class JobsTests
                 End Sub)
         Assert.Equal({"Show Name - S01E02 - Episode Title.mkv"}, FileNames(Target))
         Assert.Equal({"The Long Road - S04E12 - Crossroads.mkv"}, FileNames(Folder))
+    End Sub
+
+    <Fact>
+    Public Sub AFileThatCantBeMovedIsMarkedAndKeptAndTheOthersMove()
+        Setting("Activate Auto Move", "True")
+        Setting("Delete Folder", "True")
+        Episodes("Show.Name.S01E02.mkv", "The.Long.Road.S04E12.mkv")
+        Directory.CreateDirectory(Target)
+        File.WriteAllLines(AutoMoveFile, {"Show Name#" & Path.Combine(Target, "gone"), "The Long Road#" & Target})
+        Gui.Run(Sub()
+                    Dim main = Start()
+                    RenameAndMove(main)
+                    Assert.Equal({"Error", "File Moved!"}, main.MoveList.Items.Cast(Of ListViewItem)().Select(Function(r) r.SubItems(4).Text))
+                    Assert.False(Global.TVShowRenamer.My.MyProject.Forms.FileMoveForm.Visible)
+                End Sub)
+        Assert.Equal({"The Long Road - S04E12 - Crossroads.mkv"}, FileNames(Target))
+        Assert.Contains("Show Name - S01E02 - Episode Title.mkv", FileNames(Folder))
     End Sub
 
     <Fact>
@@ -162,6 +214,7 @@ Public Class JobsTests
                     main.BtnAutomaticRun.PerformClick()
                     Assert.All({main.FilesLoadedFromDirChkBox, main.FilesRenamedChkBox, main.AutoMoveListStartetChkBox, main.AllFilesMovedChkBox, main.ListClearedChkBox}, Sub(box) Assert.True(box.Checked, box.Text))
                     Assert.Empty(main.FileList.Items)
+                    Assert.Equal(5, Global.TVShowRenamer.My.MyProject.Forms.AutomaticRenamingForm.TaskListBox.Items.Count)
                 End Sub)
         Assert.Equal({"Show Name - S01E02 - Episode Title.mkv"}, FileNames(Target))
     End Sub
@@ -173,14 +226,16 @@ Public Class JobsTests
 
     <Fact>
     Public Sub DroppedFoldersAndFilesAreNamedAndADuplicateIsSkipped()
-        Episodes("Season/Show.Name.S01E01.mkv", "Season/Extras/Show.Name.S01E02.mkv", "Agents.Of.Time.S01E01.mp4")
+        Episodes("Season/Show.Name.S01E01.MKV", "Season/Extras/Show.Name.S01E02.mkv", "Agents.Of.Time.S01E01.MP4")
         Gui.Run(Sub()
                     Dim main = Start()
-                    Drop(main, Path.Combine(Folder, "Season"))
-                    Drop(main, Path.Combine(Folder, "Agents.Of.Time.S01E01.mp4"))
+                    Drop(main, Path.Combine(Folder, "Season", "Extras"))
+                    ' A file and a folder in one drop; the folder holds a file already in the list.
+                    Drop(main, Path.Combine(Folder, "Agents.Of.Time.S01E01.MP4"), Path.Combine(Folder, "Season"))
+                    Assert.EndsWith("Done! [Added : 2 files to list]", main.Text)
                     Drop(main, Path.Combine(Folder, "Season"))
                     Assert.Equal({"Agents.Of.Time.S01E01 > Agents Of Time - S01E01 - Day One", "Show.Name.S01E01 > Show Name - S01E01 - Pilot", "Show.Name.S01E02 > Show Name - S01E02 - Episode Title"}, Rows(main))
-                    Assert.Equal("MKV Files | 2", main.FileCountMKV.Text)
+                    Assert.Equal({"MKV Files | 2", "MP4 Files | 1"}, {main.FileCountMKV.Text, main.FileCountMP4.Text})
                 End Sub)
     End Sub
 

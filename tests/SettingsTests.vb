@@ -17,7 +17,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub AFolderPathAndTheShowZeroBoxAreSavedAndUsed()
-        Episodes("Show.Name.S01E02.mkv")
+        Episodes("Show.Name.S01E02.mkv", "Show.Name.S10E10.mkv")
         Gui.Run(Sub()
                     Dim main = Start()
                     InSettings(main, Sub(settings)
@@ -29,7 +29,7 @@ Public Class SettingsTests
                     Assert.Equal({Folder, "False"}, {Saved("Open Folder Path"), Saved("Show Zero")})
                     Gui.AcceptFolder()
                     main.BtnOpenFolder.PerformClick()
-                    Assert.Equal({"Show.Name.S01E02 > Show Name - S1E2 - Episode Title"}, Rows(main))
+                    Assert.Equal({"Show.Name.S01E02 > Show Name - S1E2 - Episode Title", "Show.Name.S10E10 > Show Name - S10E10 - Ten Years On"}, Rows(main))
                 End Sub)
     End Sub
 
@@ -64,8 +64,8 @@ Public Class SettingsTests
     <Fact>
     Public Sub AnotherLanguageIsSavedAndTheProgramRestartsInIt()
         ' Ok restarts the running program's own file, so here the program runs as its own process
-        ' and is worked with the mouse (xdotool), as a person would.
-        Dim first = Process.Start(New ProcessStartInfo("mono", "TVShowRenamer.exe") With {.WorkingDirectory = AppFolder, .UseShellExecute = False})
+        ' and is worked with the mouse (xdotool), as a person would, started from another folder.
+        Dim first = Process.Start(New ProcessStartInfo("mono", Path.Combine(AppFolder, "TVShowRenamer.exe")) With {.WorkingDirectory = Folder, .UseShellExecute = False})
         Try
             Dim menu = WaitForWindow("MenuStrip1")
             Press(menu, 20, 12) ' Files
@@ -139,8 +139,7 @@ Public Class SettingsTests
                                          Assert.False(settings.ActivateAutomaticRenaming.Checked)
                                      End Sub)
                 End Sub)
-        Assert.All(messages, Sub(message) Assert.Equal("You need to set a folder path!", message))
-        Assert.NotEmpty(messages)
+        Assert.Equal({"You need to set a folder path!"}, messages)
         Assert.Equal("False", Saved("Activate Automatic Renaming"))
     End Sub
 
