@@ -15,10 +15,7 @@ Public NotInheritable Class StandInServer
     Public ReadOnly UpdaterFile As String
 
     Private Sub New()
-        Dim probe As New TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
+        Dim port = FreePort()
         Address = "http://127.0.0.1:" & port
         Dim here = AppDomain.CurrentDomain.BaseDirectory
         UpdaterFile = Path.Combine(Path.GetTempPath(), "StandInUpdate-" & port & ".exe")
@@ -26,6 +23,15 @@ Public NotInheritable Class StandInServer
         Server = Process.Start(New ProcessStartInfo("mono", String.Join(" ", {Path.Combine(here, "TVMazeServer.exe"), port, Path.Combine(here, "shows.json"), VersionFile, UpdaterFile})) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Server.StandardOutput.ReadLine()
     End Sub
+
+    ''' <summary>A port of 127.0.0.1 that nothing listens on.</summary>
+    Public Shared Function FreePort() As Integer
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+        Return port
+    End Function
 End Class
 
 ''' <summary>Every test class is in this collection, which stops the server after the last test.</summary>

@@ -82,10 +82,7 @@ Public Class StartTests
     Public Sub AnEpisodeLookupThatFailsOtherwiseThanNotFoundIsAnError()
         ' An API that finds the show and the first episode, and fails on any other with a server error.
         Dim api As New HttpListener()
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim address = "http://127.0.0.1:" & CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
+        Dim address = "http://127.0.0.1:" & StandInServer.FreePort()
         api.Prefixes.Add(address & "/")
         api.Start()
         Threading.Tasks.Task.Run(Sub()
