@@ -78,7 +78,7 @@ Public Class AboutForm
             request = System.Net.HttpWebRequest.Create(FileToDownload)
             response = request.GetResponse
         Catch ex As Exception
-            MessageBox.Show(ProgramLanguage.AnErrorOrccured & vbCrLf &
+            MessageBox.Show(ProgramLanguage.AnErrorOccurred & vbCrLf &
                             ProgramLanguage.Error1 & vbCrLf &
                             ProgramLanguage.Error2,
                             ProgramLanguage.ErrorTxT, MessageBoxButtons.OK, MessageBoxIcon.Error)

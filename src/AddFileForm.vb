@@ -32,7 +32,7 @@ Public Class AddFileForm
         BtnDelete.Enabled = True
 
         ' Adding is allowed only while no folder is shown.
-        If CopyTo.Text = ProgramLanguage.NorDirChoosen Then
+        If CopyTo.Text = ProgramLanguage.NoDirChosen Then
             BtnFilePath.Enabled = True
         Else
             BtnFilePath.Enabled = False

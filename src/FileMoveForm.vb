@@ -62,7 +62,7 @@ Public Class FileMoveForm
     End Sub
 #End Region
 
-    Private Sub Form7_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FileMoveForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LoadDirIni()
         FileNameLabel.Text = ProgramLanguage.FileNameLabelTxT1
         FileSizeLabel.Text = ProgramLanguage.FileSizeLabelTxT1

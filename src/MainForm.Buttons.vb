@@ -20,9 +20,9 @@ Partial Public Class MainForm
                 FileExt = Path.GetExtension(file)
                 ' The FileInfo is built from the bare name without extension, and only its Name is
                 ' used.
-                Dim NewFileNam As New IO.FileInfo(Path.GetFileNameWithoutExtension(file))
+                Dim NewFileName As New IO.FileInfo(Path.GetFileNameWithoutExtension(file))
                 For Each item In FileList.Items
-                    If item.SubItems(0).Text.ToString.Equals(NewFileNam.Name) Then
+                    If item.SubItems(0).Text.ToString.Equals(NewFileName.Name) Then
                         If item.SubItems(1).Text.ToString.Equals(FileExt) Then
                             ' A name and extension already in the list skips only this file.
                             GoTo NextFile
@@ -30,18 +30,18 @@ Partial Public Class MainForm
                     End If
                 Next
                 ' Any name containing a space, "Sample" or "sample" is skipped without a message.
-                If NewFileNam.Name.Contains("Sample") Or NewFileNam.Name.Contains("sample") Or
-                    NewFileNam.Name.Contains(" - ") Or NewFileNam.Name.Contains(" . ") Or
-                    NewFileNam.Name.Contains(" ") Then
+                If NewFileName.Name.Contains("Sample") Or NewFileName.Name.Contains("sample") Or
+                    NewFileName.Name.Contains(" - ") Or NewFileName.Name.Contains(" . ") Or
+                    NewFileName.Name.Contains(" ") Then
                 Else
                     ' The name is accepted only if it contains S0 to S4 or s0 to s4 anywhere. For
                     ' example, "Show.S01E02" is added but "Show.S5E02" is not.
-                    If NewFileNam.Name.Contains("S0") Or NewFileNam.Name.Contains("S1") Or
-                        NewFileNam.Name.Contains("S2") Or NewFileNam.Name.Contains("S3") Or
-                        NewFileNam.Name.Contains("S4") Or NewFileNam.Name.Contains("s0") Or
-                        NewFileNam.Name.Contains("s1") Or NewFileNam.Name.Contains("s2") Or
-                        NewFileNam.Name.Contains("s3") Or NewFileNam.Name.Contains("s4") Then
-                        Dim NewItem As ListViewItem = FileList.Items.Add(NewFileNam.Name)
+                    If NewFileName.Name.Contains("S0") Or NewFileName.Name.Contains("S1") Or
+                        NewFileName.Name.Contains("S2") Or NewFileName.Name.Contains("S3") Or
+                        NewFileName.Name.Contains("S4") Or NewFileName.Name.Contains("s0") Or
+                        NewFileName.Name.Contains("s1") Or NewFileName.Name.Contains("s2") Or
+                        NewFileName.Name.Contains("s3") Or NewFileName.Name.Contains("s4") Then
+                        Dim NewItem As ListViewItem = FileList.Items.Add(NewFileName.Name)
                         OpenFilesCount = OpenFilesCount + 1
                         ' Below 2 the singular text is used, otherwise the plural text.
                         If OpenFilesCount < 2 Then
@@ -53,7 +53,7 @@ Partial Public Class MainForm
                         End If
                         ' These calls take no arguments. FName, FilePath and FileExt hold the
                         ' current file when they run.
-                        FName = NewFileNam.Name
+                        FName = NewFileName.Name
                         CountFilExt()
                         GetTVInfo()
                     End If
@@ -287,7 +287,7 @@ ResetCount:
         AutoMoveListStartetChkBox.Checked = False
         AllFilesMovedChkBox.Checked = False
         ListClearedChkBox.Checked = False
-        AutoMaticProgramHandling()
+        AutomaticProgramHandling()
     End Sub
 #End Region
 

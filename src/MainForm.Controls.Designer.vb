@@ -5,7 +5,7 @@ Partial Class MainForm
     Friend WithEvents OpenFileDialog1 As OpenFileDialog
     Friend WithEvents PrgsBar As ProgressBar
     Friend WithEvents FolderBrowserDialog1 As FolderBrowserDialog
-    Friend WithEvents OnOffCheker As Timer
+    Friend WithEvents OnOffChecker As Timer
     Friend WithEvents ImageList1 As ImageList
     Friend WithEvents PatchNotesToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents TVName As ListBox

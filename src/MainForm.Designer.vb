@@ -23,7 +23,7 @@ Partial Class MainForm
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
         Me.PrgsBar = New System.Windows.Forms.ProgressBar()
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
-        Me.OnOffCheker = New System.Windows.Forms.Timer(Me.components)
+        Me.OnOffChecker = New System.Windows.Forms.Timer(Me.components)
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.TVName = New System.Windows.Forms.ListBox()
         Me.AutoMoveList = New System.Windows.Forms.ListBox()
@@ -175,10 +175,10 @@ Partial Class MainForm
         '
         Me.FolderBrowserDialog1.RootFolder = System.Environment.SpecialFolder.MyComputer
         '
-        'OnOffCheker
+        'OnOffChecker
         '
-        Me.OnOffCheker.Enabled = True
-        Me.OnOffCheker.Interval = 15000
+        Me.OnOffChecker.Enabled = True
+        Me.OnOffChecker.Interval = 15000
         '
         'ImageList1
         '

@@ -596,7 +596,7 @@ NextFile:
 
     End Sub
 
-    Public Sub AutoMaticProgramHandling()
+    Public Sub AutomaticProgramHandling()
 
         ' PerformClick does nothing on a disabled button, so each button is enabled just for its
         ' click and disabled again.
@@ -683,7 +683,7 @@ NextFile:
 
     End Sub
 
-    Private Sub OnOffCheker_Tick(sender As Object, e As EventArgs) Handles OnOffCheker.Tick
+    Private Sub OnOffChecker_Tick(sender As Object, e As EventArgs) Handles OnOffChecker.Tick
 
         If CheckForInternetConnection() = True Then
             OnOff = ProgramLanguage.NetStatusOnline

@@ -97,7 +97,7 @@ Partial Public Class MainForm
         SettingsForm.FilenameSplitLabel.ForeColor = LabelColor
         SettingsForm.SplitDropBox.BackColor = ComboBoxBackColor
         SettingsForm.SplitDropBox.ForeColor = ComboBoxForeColor
-        SettingsForm.FilenmaeTokenLabel.ForeColor = LabelColor
+        SettingsForm.FilenameTokenLabel.ForeColor = LabelColor
         SettingsForm.TTT.BackColor = EditBackColor
         SettingsForm.TTT.ForeColor = EditForeColor
         SettingsForm.ST.BackColor = EditBackColor

@@ -97,7 +97,7 @@ Public Class ProgramLanguage
     Public Shared Property BtnVerCheck As String
     Public Shared Property BtnVerCheckNew As String
     Public Shared Property NewestVersion As String
-    Public Shared Property AnErrorOrccured As String
+    Public Shared Property AnErrorOccurred As String
     Public Shared Property ErrorTxT As String
     Public Shared Property Error1 As String
     Public Shared Property Error2 As String
@@ -117,7 +117,7 @@ Public Class ProgramLanguage
 #End Region
 
 #Region "AddFileForm"
-    Public Shared Property NorDirChoosen As String
+    Public Shared Property NoDirChosen As String
     Public Shared Property TVShowCol As String
     Public Shared Property MoveToPathCol As String
     Public Shared Property MsgBoxWarning As String
@@ -307,7 +307,7 @@ Public Class ProgramLanguage
         ' The split label at y 390 lines up with SplitDropBox at y 388. Their X positions change
         ' together per language in the same way as the pairs above.
         SettingsForm.FilenameSplitLabel.Location = New Point(36, 390)
-        SettingsForm.FilenmaeTokenLabel.Text = "Filename Tokens :"
+        SettingsForm.FilenameTokenLabel.Text = "Filename Tokens :"
         SettingsForm.ToolTip1.SetToolTip(SettingsForm.OpenFilePath, "If this field Is left blank Then you will see the List Of your drives, when you use the 'Open Files' button.")
         SettingsForm.ToolTip1.SetToolTip(SettingsForm.OpenFolderPath, "If this field is left blank then you will see the list of your drives, when you use the 'Open Folder' button.")
         SettingsForm.ActivateAutomaticRenaming.Text = "Activate Automatic Renaming?"
@@ -348,7 +348,7 @@ Public Class ProgramLanguage
         AboutForm.Credit.Text = "Credit to these plugins : "
         AboutForm.Donate.Text = "Support The App (If you like)"
         ProgramLanguage.NewestVersion = "You got the newest version!"
-        ProgramLanguage.AnErrorOrccured = "An error occurred while downloading file. Possibe causes : "
+        ProgramLanguage.AnErrorOccurred = "An error occurred while downloading file. Possibe causes : "
         ProgramLanguage.ErrorTxT = "Error"
         ProgramLanguage.Error1 = "1) File doesn't exist"
         ProgramLanguage.Error2 = "2) Remote server error"
@@ -391,7 +391,7 @@ Public Class ProgramLanguage
         ProgramLanguage.Question = "Question?"
         ProgramLanguage.WantToDel = "You want to delete the show"
         ProgramLanguage.FromTheList = "from the list?"
-        ProgramLanguage.NorDirChoosen = "[No dir choosen]"
+        ProgramLanguage.NoDirChosen = "[No dir choosen]"
         AddFileForm.BtnFilePath.Text = "Choose file path and add"
         AddFileForm.BtnEdit.Text = "Edit path / dir"
         ProgramLanguage.BtnEditTxT1 = "Edit path / dir"
@@ -553,7 +553,7 @@ Public Class ProgramLanguage
         SettingsForm.ChoosePathLabel.Text = "Vælg 'Åben Mappe' sti :"
         SettingsForm.FilenameSplitLabel.Text = "Filnavn Opdeling :"
         SettingsForm.FilenameSplitLabel.Location = New Point(26, 390)
-        SettingsForm.FilenmaeTokenLabel.Text = "Filnavn Koder :"
+        SettingsForm.FilenameTokenLabel.Text = "Filnavn Koder :"
         SettingsForm.ToolTip1.SetToolTip(SettingsForm.OpenFilePath, "Hvis dette felt er tomt så vil du se din drev liste, når du bruger 'Åben Fil' knappen.")
         SettingsForm.ToolTip1.SetToolTip(SettingsForm.OpenFolderPath, "Hvis dette felt er tomt så vil du se din drev liste, når du bruger 'Åben Mappe' knappen.")
         SettingsForm.ActivateAutomaticRenaming.Text = "Aktiver Automatisk Kørsel?"
@@ -591,7 +591,7 @@ Public Class ProgramLanguage
         AboutForm.Credit.Text = "Kreditering til disse plugins : "
         AboutForm.Donate.Text = "Støt mig (Hvis du har lyst)"
         ProgramLanguage.NewestVersion = "Du har allerede den nyeste version!"
-        ProgramLanguage.AnErrorOrccured = "Der opstod en fejl under download af filen. Mulige årsagr : "
+        ProgramLanguage.AnErrorOccurred = "Der opstod en fejl under download af filen. Mulige årsagr : "
         ProgramLanguage.ErrorTxT = "Fejl"
         ProgramLanguage.Error1 = "1) Filen eksistere ikke"
         ProgramLanguage.Error2 = "2) Serveren er nede"
@@ -632,7 +632,7 @@ Public Class ProgramLanguage
         ProgramLanguage.Question = "Spørgsmål?"
         ProgramLanguage.WantToDel = "Vil du slette følgende TV Serie"
         ProgramLanguage.FromTheList = "fra listen?"
-        ProgramLanguage.NorDirChoosen = "[Ingen sti valgt]"
+        ProgramLanguage.NoDirChosen = "[Ingen sti valgt]"
         AddFileForm.BtnFilePath.Text = "Vælg fil sti og tilføj"
         AddFileForm.BtnEdit.Text = "Editer sti / mappe"
         ProgramLanguage.BtnEditTxT1 = "Editer sti / mappe"

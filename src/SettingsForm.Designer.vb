@@ -48,7 +48,7 @@ Partial Class SettingsForm
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
         Me.BtnFolderPath = New System.Windows.Forms.Button()
         Me.ChoosePathLabel = New System.Windows.Forms.Label()
-        Me.FilenmaeTokenLabel = New System.Windows.Forms.Label()
+        Me.FilenameTokenLabel = New System.Windows.Forms.Label()
         Me.AddSubs = New System.Windows.Forms.CheckBox()
         Me.ShowFilePath = New System.Windows.Forms.CheckBox()
         Me.DelDirChk = New System.Windows.Forms.CheckBox()
@@ -290,15 +290,15 @@ Partial Class SettingsForm
         Me.ChoosePathLabel.TabIndex = 22
         Me.ChoosePathLabel.Text = "Choose ""Open Folder"" path :"
         '
-        'FilenmaeTokenLabel
+        'FilenameTokenLabel
         '
-        Me.FilenmaeTokenLabel.AutoSize = True
-        Me.FilenmaeTokenLabel.Font = New System.Drawing.Font("Times New Roman", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilenmaeTokenLabel.Location = New System.Drawing.Point(84, 419)
-        Me.FilenmaeTokenLabel.Name = "FilenmaeTokenLabel"
-        Me.FilenmaeTokenLabel.Size = New System.Drawing.Size(122, 17)
-        Me.FilenmaeTokenLabel.TabIndex = 25
-        Me.FilenmaeTokenLabel.Text = "Filename Tokens :"
+        Me.FilenameTokenLabel.AutoSize = True
+        Me.FilenameTokenLabel.Font = New System.Drawing.Font("Times New Roman", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FilenameTokenLabel.Location = New System.Drawing.Point(84, 419)
+        Me.FilenameTokenLabel.Name = "FilenameTokenLabel"
+        Me.FilenameTokenLabel.Size = New System.Drawing.Size(122, 17)
+        Me.FilenameTokenLabel.TabIndex = 25
+        Me.FilenameTokenLabel.Text = "Filename Tokens :"
         '
         'AddSubs
         '
@@ -375,7 +375,7 @@ Partial Class SettingsForm
         Me.Controls.Add(Me.ShowFilePath)
         Me.Controls.Add(Me.ActivateAutoMove)
         Me.Controls.Add(Me.AddSubs)
-        Me.Controls.Add(Me.FilenmaeTokenLabel)
+        Me.Controls.Add(Me.FilenameTokenLabel)
         Me.Controls.Add(Me.AddSubdir)
         Me.Controls.Add(Me.BtnOk)
         Me.Controls.Add(Me.BtnFolderPath)
@@ -432,7 +432,7 @@ Partial Class SettingsForm
     Friend WithEvents ChoosePathLabel As System.Windows.Forms.Label
     Friend WithEvents OpenFolderPath As System.Windows.Forms.TextBox
     Friend WithEvents AddSubdir As System.Windows.Forms.CheckBox
-    Friend WithEvents FilenmaeTokenLabel As System.Windows.Forms.Label
+    Friend WithEvents FilenameTokenLabel As System.Windows.Forms.Label
     Friend WithEvents AddSubs As System.Windows.Forms.CheckBox
     Friend WithEvents ActivateAutoMove As System.Windows.Forms.CheckBox
     Friend WithEvents ShowFilePath As System.Windows.Forms.CheckBox
