@@ -45,13 +45,13 @@ Public Class FileMoveForm
     Sub RemoveDuplicates()
         DirToDelete.Sorted = True
         DirToDelete.Refresh()
-        Dim Samount As Integer
-        Samount = DirToDelete.Items.Count
-        If Samount > 1 Then
+        Dim ItemCount As Integer
+        ItemCount = DirToDelete.Items.Count
+        If ItemCount > 1 Then
             Dim Record As String
             Dim i As Integer
-            Record = DirToDelete.Items.Item(Samount - 1)
-            For i = Samount - 2 To 0 Step -1
+            Record = DirToDelete.Items.Item(ItemCount - 1)
+            For i = ItemCount - 2 To 0 Step -1
                 If DirToDelete.Items.Item(i) = Record Then
                     DirToDelete.Items.RemoveAt(i)
                 Else
@@ -96,7 +96,7 @@ Public Class FileMoveForm
         Dim FName As String
         Dim ToPath As String
         Dim FromPath As String
-        Dim Topic As String
+        Dim ToDir As String
         Dim Count As Integer
 
         For i = 0 To MainForm.MoveList.Items.Count - 1
@@ -104,14 +104,14 @@ Public Class FileMoveForm
             FPath = MainForm.MoveList.Items(i).SubItems.Item(2).Text & "\" & MainForm.MoveList.Items(i).SubItems.Item(1).Text
             ToPath = MainForm.MoveList.Items(i).SubItems.Item(3).Text & "\" & MainForm.MoveList.Items(i).SubItems.Item(1).Text
             FromPath = MainForm.MoveList.Items(i).SubItems.Item(2).Text
-            Topic = MainForm.MoveList.Items(i).SubItems.Item(3).Text
+            ToDir = MainForm.MoveList.Items(i).SubItems.Item(3).Text
 
             Count = Count + 1
             FileNameLabel.Text = ProgramLanguage.FileNameLabelTxT2 & FName
             FileSizeLabel.Text = ProgramLanguage.FileSizeLabelTxT2 & MainForm.GetFileSize(FPath)
 
             MoveFromLabel.Text = ProgramLanguage.MoveFromLabelTxT2 & FromPath
-            MoveToLabel.Text = ProgramLanguage.MoveToLabelTxT2 & Topic
+            MoveToLabel.Text = ProgramLanguage.MoveToLabelTxT2 & ToDir
 
             ' A file that can't be copied or deleted is marked as failed, its folder is not
             ' deleted, and the move goes on with the next file.

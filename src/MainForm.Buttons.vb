@@ -68,7 +68,6 @@ NextFile:
                 Text = "T:S:R [Tv Show Renamer] v." & SystemVersion & " - [" & ProgramLanguage.FormStatus & " : " & OnOff & "] - " & ProgramLanguage.AddTxTDoneAdding & ": " & OpenFilesCount.ToString & ProgramLanguage.AddTxTFilesToList
                 AddTxT = " - " & ProgramLanguage.AddTxTDoneAdding & ": " & OpenFilesCount.ToString & ProgramLanguage.AddTxTFilesToList
             End If
-ResetCount:
             ' The count is reset here so the next open starts from zero.
             OpenFilesCount = 0 'reset
             If FileList.Items.Count = 0 Then
@@ -97,7 +96,7 @@ ResetCount:
         OneSrt = False
         Dim FullOldFilePath As String
         Dim FullNewFilePath As String
-        Dim Cou As Integer
+        Dim RowIndex As Integer
         Dim OneSRTName As String
         PrgsBar.Minimum = 0
         ' An empty list returns before CountTvName runs and before the progress bar is touched.
@@ -105,16 +104,16 @@ ResetCount:
             Exit Sub
         End If
         CountTvName()
-        For Cou = 0 To FileList.Items.Count - 1
+        For RowIndex = 0 To FileList.Items.Count - 1
             ' OneSrt is only reassigned on .srt rows, so on other rows it keeps the value from the
             ' last .srt row above them.
             If ShowSRTFiles = True Then
-                If FileList.Items(Cou).SubItems(1).Text = ".srt" Then
+                If FileList.Items(RowIndex).SubItems(1).Text = ".srt" Then
                     ' The key is column 6, then column 7, then the extension. If that key is in
                     ' OnlyOneSRTArr, the subtitle is renamed without a language suffix.
-                    OneSRTName = FileList.Items(Cou).SubItems(6).Text & FileList.Items(Cou).SubItems(7).Text & FileList.Items(Cou).SubItems(1).Text
+                    OneSRTName = FileList.Items(RowIndex).SubItems(6).Text & FileList.Items(RowIndex).SubItems(7).Text & FileList.Items(RowIndex).SubItems(1).Text
                     If OnlyOneSRTArr.Contains(OneSRTName) Then
-                        FileList.Items(Cou).SubItems(4).Text = ProgramLanguage.SRTAutoRename
+                        FileList.Items(RowIndex).SubItems(4).Text = ProgramLanguage.SRTAutoRename
                         OneSrt = True
                     Else
                         OneSrt = False
@@ -123,12 +122,12 @@ ResetCount:
                 ' A row is renamed only if it is checked, its lookup did not fail, it has a
                 ' subtitle language, and it is not already in SuccessfulColor. The colour is what
                 ' stops a second click renaming it again.
-                If FileList.Items(Cou).Checked = True And FileList.Items(Cou).SubItems(3).Text <> ProgramLanguage.GetTvInfoError And FileList.Items(Cou).SubItems(4).Text <> ProgramLanguage.SRTNoLang And Not FileList.Items(Cou).ForeColor = SuccessfulColor Then
-                        ColFileName = FileList.Items(Cou).Text
-                        ColExt = FileList.Items(Cou).SubItems(1).Text
-                        ColPath = FileList.Items(Cou).SubItems(2).Text
-                        ColNewFileName = FileList.Items(Cou).SubItems(3).Text
-                        ColSubLang = FileList.Items(Cou).SubItems(4).Text
+                If FileList.Items(RowIndex).Checked = True And FileList.Items(RowIndex).SubItems(3).Text <> ProgramLanguage.GetTvInfoError And FileList.Items(RowIndex).SubItems(4).Text <> ProgramLanguage.SRTNoLang And Not FileList.Items(RowIndex).ForeColor = SuccessfulColor Then
+                        ColFileName = FileList.Items(RowIndex).Text
+                        ColExt = FileList.Items(RowIndex).SubItems(1).Text
+                        ColPath = FileList.Items(RowIndex).SubItems(2).Text
+                        ColNewFileName = FileList.Items(RowIndex).SubItems(3).Text
+                        ColSubLang = FileList.Items(RowIndex).SubItems(4).Text
                         FullOldFilePath = ColPath & "\" & ColFileName & ColExt
                         If ColExt = ".srt" Then
                             If OneSrt = True Then
@@ -143,35 +142,35 @@ ResetCount:
                         End If
                         Rename(FullOldFilePath, FullNewFilePath)
                     ' This adds a subitem so that index 5 exists before it is written.
-                    FileList.Items(Cou).SubItems.Add("")
-                    FileList.Items(Cou).SubItems(5).Text = ProgramLanguage.ReNamedOk
-                        FileList.Items(Cou).ForeColor = SuccessfulColor
-                        FileList.Items(Cou).Checked = False
+                    FileList.Items(RowIndex).SubItems.Add("")
+                    FileList.Items(RowIndex).SubItems(5).Text = ProgramLanguage.ReNamedOk
+                        FileList.Items(RowIndex).ForeColor = SuccessfulColor
+                        FileList.Items(RowIndex).Checked = False
                     End If
-                If FileList.Items(Cou).Checked = False And FileList.Items(Cou).SubItems(3).Text = ProgramLanguage.GetTvInfoError Then
-                    FileList.Items(Cou).ForeColor = ErrorCodeColor
+                If FileList.Items(RowIndex).Checked = False And FileList.Items(RowIndex).SubItems(3).Text = ProgramLanguage.GetTvInfoError Then
+                    FileList.Items(RowIndex).ForeColor = ErrorCodeColor
                 End If
                 If OneSrt = True Then
-                    If FileList.Items(Cou).Checked = False And FileList.Items(Cou).SubItems(4).Text = ProgramLanguage.SRTAutoRename Then
-                        FileList.Items(Cou).SubItems(5).Text = ProgramLanguage.ReNamedOk
-                        FileList.Items(Cou).Checked = False
-                        FileList.Items(Cou).ForeColor = SuccessfulColor
+                    If FileList.Items(RowIndex).Checked = False And FileList.Items(RowIndex).SubItems(4).Text = ProgramLanguage.SRTAutoRename Then
+                        FileList.Items(RowIndex).SubItems(5).Text = ProgramLanguage.ReNamedOk
+                        FileList.Items(RowIndex).Checked = False
+                        FileList.Items(RowIndex).ForeColor = SuccessfulColor
                     End If
                 Else
-                    If FileList.Items(Cou).Checked = True And FileList.Items(Cou).SubItems(4).Text = ProgramLanguage.SRTNoLang Then
-                        FileList.Items(Cou).SubItems(5).Text = ProgramLanguage.SRTError
-                        FileList.Items(Cou).ForeColor = ErrorCodeColor
+                    If FileList.Items(RowIndex).Checked = True And FileList.Items(RowIndex).SubItems(4).Text = ProgramLanguage.SRTNoLang Then
+                        FileList.Items(RowIndex).SubItems(5).Text = ProgramLanguage.SRTError
+                        FileList.Items(RowIndex).ForeColor = ErrorCodeColor
                     End If
                 End If
                 If ActivateAutoMove = True Then
                     ' With subtitles shown, the key for the move list is read from column 6.
                     ' Without them, it is read from column 5, because the column layouts differ.
-                    SearchAutoMoveList(FileList.Items(Cou).SubItems(6).Text)
+                    SearchAutoMoveList(FileList.Items(RowIndex).SubItems(6).Text)
                     ' InAutoMoveList is read right after SearchAutoMoveList, so this check depends
                     ' on the order of these calls.
                     If InAutoMoveList = True Then
-                        FileToMove = FileList.Items(Cou).SubItems(3).Text & FileList.Items(Cou).SubItems(1).Text
-                        MoveFrom = FileList.Items(Cou).SubItems(2).Text
+                        FileToMove = FileList.Items(RowIndex).SubItems(3).Text & FileList.Items(RowIndex).SubItems(1).Text
+                        MoveFrom = FileList.Items(RowIndex).SubItems(2).Text
                         ' Every row in MoveList gets four more subitems, and DirToDelete gets
                         ' MoveFrom once per row.
                         For Each item As ListViewItem In MoveList.Items
@@ -189,29 +188,29 @@ ResetCount:
                 ' Maximum is the row count, so each row adds one step.
                 PrgsBar.Increment(1)
             Else
-                If FileList.Items(Cou).Checked = True And FileList.Items(Cou).SubItems(3).Text <> ProgramLanguage.GetTvInfoError _
-                And Not FileList.Items(Cou).ForeColor = SuccessfulColor Then
-                    ColFileName = FileList.Items(Cou).Text
-                    ColExt = FileList.Items(Cou).SubItems(1).Text
-                    ColPath = FileList.Items(Cou).SubItems(2).Text
-                    ColNewFileName = FileList.Items(Cou).SubItems(3).Text
+                If FileList.Items(RowIndex).Checked = True And FileList.Items(RowIndex).SubItems(3).Text <> ProgramLanguage.GetTvInfoError _
+                And Not FileList.Items(RowIndex).ForeColor = SuccessfulColor Then
+                    ColFileName = FileList.Items(RowIndex).Text
+                    ColExt = FileList.Items(RowIndex).SubItems(1).Text
+                    ColPath = FileList.Items(RowIndex).SubItems(2).Text
+                    ColNewFileName = FileList.Items(RowIndex).SubItems(3).Text
                     FullOldFilePath = ColPath & "\" & ColFileName & ColExt
                     FullNewFilePath = ColPath & "\" & ColNewFileName & ColExt
                     Rename(FullOldFilePath, FullNewFilePath)
                     ' Without subtitles there is no language column, so the status goes in column
                     ' 4 instead of 5.
-                    FileList.Items(Cou).SubItems(4).Text = ProgramLanguage.ReNamedOk
-                    FileList.Items(Cou).ForeColor = SuccessfulColor
-                    FileList.Items(Cou).Checked = False
+                    FileList.Items(RowIndex).SubItems(4).Text = ProgramLanguage.ReNamedOk
+                    FileList.Items(RowIndex).ForeColor = SuccessfulColor
+                    FileList.Items(RowIndex).Checked = False
                 End If
-                If FileList.Items(Cou).Checked = False And FileList.Items(Cou).SubItems(3).Text = ProgramLanguage.GetTvInfoError Then
-                    FileList.Items(Cou).ForeColor = ErrorCodeColor
+                If FileList.Items(RowIndex).Checked = False And FileList.Items(RowIndex).SubItems(3).Text = ProgramLanguage.GetTvInfoError Then
+                    FileList.Items(RowIndex).ForeColor = ErrorCodeColor
                 End If
                 If ActivateAutoMove = True Then
-                    SearchAutoMoveList(FileList.Items(Cou).SubItems(5).Text)
+                    SearchAutoMoveList(FileList.Items(RowIndex).SubItems(5).Text)
                     If InAutoMoveList = True Then
-                        FileToMove = FileList.Items(Cou).SubItems(3).Text & FileList.Items(Cou).SubItems(1).Text
-                        MoveFrom = FileList.Items(Cou).SubItems(2).Text
+                        FileToMove = FileList.Items(RowIndex).SubItems(3).Text & FileList.Items(RowIndex).SubItems(1).Text
+                        MoveFrom = FileList.Items(RowIndex).SubItems(2).Text
                         For Each item As ListViewItem In MoveList.Items
                             item.SubItems.Add(FileToMove)
                             item.SubItems.Add(MoveFrom)

@@ -135,7 +135,7 @@ FindTitle:
                 Dim s0 As String = LCs
                 Dim E As String = Episode
                 Dim e0 As String = LCe
-                Dim es As String = SettingsForm.EksSpl1.Text
+                Dim es As String = SettingsForm.SplitExample1.Text
 
                 item.SubItems.Add(FileExt)
                 item.SubItems.Add(FilePath)
@@ -339,10 +339,10 @@ CheckErr:
         InAutoMoveList = False
 
         For Each listEntry In AutoMoveList.Items
-            Dim tvname_as As String = listEntry.ToString()
+            Dim showName As String = listEntry.ToString()
 
             ' Matching is exact and case-sensitive, and the first matching entry wins.
-            If tvname_as = searchTerm Then
+            If showName = searchTerm Then
 
                 InAutoMoveList = True
                 AutoMoveList.SelectedItem = listEntry
@@ -368,9 +368,9 @@ CheckErr:
         AllReadyInList = False
 
         For Each listEntry In AutoMoveList.Items
-            Dim tvname_as As String = listEntry.ToString()
+            Dim showName As String = listEntry.ToString()
 
-            If tvname_as = searchTerm Then
+            If showName = searchTerm Then
                 AllReadyInList = True
                 InMoveList.Text = "Yes"
 
@@ -441,22 +441,22 @@ CheckErr:
 
         ' GetTVInfo runs after every file, including skipped ones, and works on all unnamed rows.
         ' FName holds the most recently added file.
-        For Each dra As IO.FileInfo In di.GetFiles("*.*", SearchOption)
+        For Each foundFile As IO.FileInfo In di.GetFiles("*.*", SearchOption)
 
             If ShowSRTFiles = True Then
 
                 ' The extension check ignores case, so ".MKV" files are picked up too.
-                If dra.Extension.ToLower() = ".mkv" Or dra.Extension.ToLower() = ".avi" Or dra.Extension.ToLower() = ".mp4" Or dra.Extension.ToLower() = ".srt" Then
+                If foundFile.Extension.ToLower() = ".mkv" Or foundFile.Extension.ToLower() = ".avi" Or foundFile.Extension.ToLower() = ".mp4" Or foundFile.Extension.ToLower() = ".srt" Then
 
-                    FileExt = dra.Extension
-                    FilePath = dra.DirectoryName
-                    Dim fullPath As String = System.IO.Path.GetFileNameWithoutExtension(dra.Name)
+                    FileExt = foundFile.Extension
+                    FilePath = foundFile.DirectoryName
+                    Dim fileName As String = System.IO.Path.GetFileNameWithoutExtension(foundFile.Name)
 
                     For Each LiItem In FileList.Items
 
                         ' With subtitles shown, a video and a subtitle can share a name, so a file
                         ' counts as a duplicate only when the extension matches too.
-                        If LiItem.SubItems(0).Text.ToString().Equals(fullPath) Then
+                        If LiItem.SubItems(0).Text.ToString().Equals(fileName) Then
 
                             If LiItem.SubItems(1).Text.ToString().Equals(FileExt) Then
 
@@ -470,28 +470,28 @@ CheckErr:
 
                     ' Any space excludes the file. The " - " and " . " tests are covered by the
                     ' last check.
-                    If fullPath.Contains("Sample") Or
-                       fullPath.Contains("sample") Or
-                       fullPath.Contains(" - ") Or
-                       fullPath.Contains(" . ") Or
-                       fullPath.Contains(" ") Then
+                    If fileName.Contains("Sample") Or
+                       fileName.Contains("sample") Or
+                       fileName.Contains(" - ") Or
+                       fileName.Contains(" . ") Or
+                       fileName.Contains(" ") Then
 
                     Else
 
                         ' A season marker S0 to S4, in either case, must appear somewhere in the
                         ' name to add the file.
-                        If fullPath.Contains("S0") Or
-                           fullPath.Contains("S1") Or
-                           fullPath.Contains("S2") Or
-                           fullPath.Contains("S3") Or
-                           fullPath.Contains("S4") Or
-                           fullPath.Contains("s0") Or
-                           fullPath.Contains("s1") Or
-                           fullPath.Contains("s2") Or
-                           fullPath.Contains("s3") Or
-                           fullPath.Contains("s4") Then
+                        If fileName.Contains("S0") Or
+                           fileName.Contains("S1") Or
+                           fileName.Contains("S2") Or
+                           fileName.Contains("S3") Or
+                           fileName.Contains("S4") Or
+                           fileName.Contains("s0") Or
+                           fileName.Contains("s1") Or
+                           fileName.Contains("s2") Or
+                           fileName.Contains("s3") Or
+                           fileName.Contains("s4") Then
 
-                            FileList.Items.Add(fullPath)
+                            FileList.Items.Add(fileName)
 
                             OpenFolderCount = OpenFolderCount + 1
                             ' This chooses the singular text for one file and the plural for more.
@@ -506,7 +506,7 @@ CheckErr:
                             End If
 
                             CountFilExt()
-                            FName = fullPath
+                            FName = fileName
 
                         End If
 
@@ -516,39 +516,39 @@ CheckErr:
 
             Else
 
-                If dra.Extension.ToLower() = ".mkv" Or dra.Extension.ToLower() = ".avi" Or dra.Extension.ToLower() = ".mp4" Then
+                If foundFile.Extension.ToLower() = ".mkv" Or foundFile.Extension.ToLower() = ".avi" Or foundFile.Extension.ToLower() = ".mp4" Then
 
-                    FileExt = dra.Extension
-                    FilePath = dra.DirectoryName
-                    Dim fullPath As String = System.IO.Path.GetFileNameWithoutExtension(dra.Name)
+                    FileExt = foundFile.Extension
+                    FilePath = foundFile.DirectoryName
+                    Dim fileName As String = System.IO.Path.GetFileNameWithoutExtension(foundFile.Name)
 
                     For Each LiItem In FileList.Items
                         ' Without subtitles, a matching name alone is enough to skip the file.
-                        If LiItem.SubItems(0).Text.ToString().Equals(fullPath) Then
+                        If LiItem.SubItems(0).Text.ToString().Equals(fileName) Then
                             GoTo NextFile
                         End If
                     Next
 
-                    If fullPath.Contains("Sample") Or
-                       fullPath.Contains("sample") Or
-                       fullPath.Contains(" - ") Or
-                       fullPath.Contains(" . ") Or
-                       fullPath.Contains(" ") Then
+                    If fileName.Contains("Sample") Or
+                       fileName.Contains("sample") Or
+                       fileName.Contains(" - ") Or
+                       fileName.Contains(" . ") Or
+                       fileName.Contains(" ") Then
 
                     Else
 
-                        If fullPath.Contains("S0") Or
-                           fullPath.Contains("S1") Or
-                           fullPath.Contains("S2") Or
-                           fullPath.Contains("S3") Or
-                           fullPath.Contains("S4") Or
-                           fullPath.Contains("s0") Or
-                           fullPath.Contains("s1") Or
-                           fullPath.Contains("s2") Or
-                           fullPath.Contains("s3") Or
-                           fullPath.Contains("s4") Then
+                        If fileName.Contains("S0") Or
+                           fileName.Contains("S1") Or
+                           fileName.Contains("S2") Or
+                           fileName.Contains("S3") Or
+                           fileName.Contains("S4") Or
+                           fileName.Contains("s0") Or
+                           fileName.Contains("s1") Or
+                           fileName.Contains("s2") Or
+                           fileName.Contains("s3") Or
+                           fileName.Contains("s4") Then
 
-                            FileList.Items.Add(fullPath)
+                            FileList.Items.Add(fileName)
 
                             OpenFolderCount = OpenFolderCount + 1
                             If OpenFolderCount < 2 Then
@@ -562,7 +562,7 @@ CheckErr:
                             End If
 
                             CountFilExt()
-                            FName = fullPath
+                            FName = fileName
 
                         End If
 

@@ -24,7 +24,7 @@ Partial Public Class MainForm
             ' VB names are case-insensitive, so the loop variable "count" below is this local and
             ' not the class field Count.
             Dim Count As Integer
-            Dim lvwX As New ListViewItem
+            Dim DroppedItem As New ListViewItem
             For count = 0 To files.Length - 1
                 ' ShowSRTFiles decides whether .srt files are accepted. The branch below repeats
                 ' the same steps with .srt added to the allowed extensions.
@@ -35,12 +35,12 @@ Partial Public Class MainForm
                         For Each file In My.Computer.FileSystem.GetFiles(files(count), FileIO.SearchOption.SearchAllSubDirectories, "*.*")
                             If My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".mkv" Or My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".avi" Or My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".mp4" Or My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".srt" Then
                                 FilePath = Path.GetDirectoryName(file)
-                                lvwX.Text = System.IO.Path.GetFileNameWithoutExtension(file)
+                                DroppedItem.Text = System.IO.Path.GetFileNameWithoutExtension(file)
                                 FileExt = My.Computer.FileSystem.GetFileInfo(file).Extension
                                 For Each s As Object In FileList.Items
-                                    If s.SubItems(0).Text.ToString.Equals(lvwX.Text) Then
+                                    If s.SubItems(0).Text.ToString.Equals(DroppedItem.Text) Then
                                         If s.SubItems(1).Text.ToString.Equals(FileExt) Then
-                                            GoTo SkipError3
+                                            GoTo NextFolderFileWithSRT
                                         End If
                                     End If
                                 Next
@@ -49,16 +49,16 @@ Partial Public Class MainForm
                                 ' skipped while "Show.S01E01" is kept. The " - " and " . " tests
                                 ' are already covered by the single-space test. Only "Sample" and
                                 ' "sample" are filtered, so other casings pass.
-                                If lvwX.Text.Contains("Sample") = True Or lvwX.Text.Contains("sample") = True Or lvwX.Text.Contains(" - ") = True Or lvwX.Text.Contains(" . ") = True Or lvwX.Text.Contains(" ") = True Then
-                                    GoTo SkipError3
+                                If DroppedItem.Text.Contains("Sample") = True Or DroppedItem.Text.Contains("sample") = True Or DroppedItem.Text.Contains(" - ") = True Or DroppedItem.Text.Contains(" . ") = True Or DroppedItem.Text.Contains(" ") = True Then
+                                    GoTo NextFolderFileWithSRT
                                 End If
 
                                 ' A file is kept only if its name contains S or s followed by 0 to
                                 ' 4 somewhere. For example, "Show.S01E02" matches on "S0" and
                                 ' "show.s12e03" matches on "s1". Names that match nothing are
                                 ' silently left out.
-                                If lvwX.Text.Contains("S0") = True Or lvwX.Text.Contains("S1") = True Or lvwX.Text.Contains("S2") = True Or lvwX.Text.Contains("S3") = True Or lvwX.Text.Contains("S4") = True Or lvwX.Text.Contains("s0") = True Or lvwX.Text.Contains("s1") = True Or lvwX.Text.Contains("s2") = True Or lvwX.Text.Contains("s3") = True Or lvwX.Text.Contains("s4") = True Then
-                                    FileList.Items.Add(lvwX.Text)
+                                If DroppedItem.Text.Contains("S0") = True Or DroppedItem.Text.Contains("S1") = True Or DroppedItem.Text.Contains("S2") = True Or DroppedItem.Text.Contains("S3") = True Or DroppedItem.Text.Contains("S4") = True Or DroppedItem.Text.Contains("s0") = True Or DroppedItem.Text.Contains("s1") = True Or DroppedItem.Text.Contains("s2") = True Or DroppedItem.Text.Contains("s3") = True Or DroppedItem.Text.Contains("s4") = True Then
+                                    FileList.Items.Add(DroppedItem.Text)
                                     DropFileCount = DropFileCount + 1
                                     ' A count of 1 takes the singular wording and any larger count
                                     ' the plural. AddTxT keeps the same suffix that is written
@@ -73,34 +73,34 @@ Partial Public Class MainForm
                                     ' FName, FilePath and FileExt must hold the current file
                                     ' before CountFilExt and GetTVInfo run, because neither call
                                     ' takes arguments.
-                                    FName = lvwX.Text
+                                    FName = DroppedItem.Text
                                     CountFilExt()
                                     GetTVInfo()
                                 End If
                             End If
-SkipError3:
+NextFolderFileWithSRT:
                         Next
                     Else
                         ' A dropped path that is not a folder is handled as one file. Only its own
                         ' extension is checked.
                         If My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".mkv" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".avi" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".mp4" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".srt" Then
                             FilePath = Path.GetDirectoryName(files(count))
-                            lvwX.Text = System.IO.Path.GetFileNameWithoutExtension(files(count))
+                            DroppedItem.Text = System.IO.Path.GetFileNameWithoutExtension(files(count))
                             FileExt = My.Computer.FileSystem.GetFileInfo(files(count)).Extension
                             For Each s As Object In FileList.Items
-                                If s.SubItems(0).Text.ToString.Equals(lvwX.Text) Then
+                                If s.SubItems(0).Text.ToString.Equals(DroppedItem.Text) Then
                                     If s.SubItems(1).Text.ToString.Equals(FileExt) Then
-                                        GoTo SkipError1
+                                        GoTo NextDroppedPath
                                     End If
                                 End If
                             Next
 
-                            If lvwX.Text.Contains("Sample") = True Or lvwX.Text.Contains("sample") = True Or lvwX.Text.Contains(" - ") = True Or lvwX.Text.Contains(" . ") = True Or lvwX.Text.Contains(" ") = True Then
-                                GoTo SkipError1
+                            If DroppedItem.Text.Contains("Sample") = True Or DroppedItem.Text.Contains("sample") = True Or DroppedItem.Text.Contains(" - ") = True Or DroppedItem.Text.Contains(" . ") = True Or DroppedItem.Text.Contains(" ") = True Then
+                                GoTo NextDroppedPath
                             End If
 
-                            If lvwX.Text.Contains("S0") = True Or lvwX.Text.Contains("S1") = True Or lvwX.Text.Contains("S2") = True Or lvwX.Text.Contains("S3") = True Or lvwX.Text.Contains("S4") = True Or lvwX.Text.Contains("s0") = True Or lvwX.Text.Contains("s1") = True Or lvwX.Text.Contains("s2") = True Or lvwX.Text.Contains("s3") = True Or lvwX.Text.Contains("s4") = True Then
-                                FileList.Items.Add(lvwX.Text)
+                            If DroppedItem.Text.Contains("S0") = True Or DroppedItem.Text.Contains("S1") = True Or DroppedItem.Text.Contains("S2") = True Or DroppedItem.Text.Contains("S3") = True Or DroppedItem.Text.Contains("S4") = True Or DroppedItem.Text.Contains("s0") = True Or DroppedItem.Text.Contains("s1") = True Or DroppedItem.Text.Contains("s2") = True Or DroppedItem.Text.Contains("s3") = True Or DroppedItem.Text.Contains("s4") = True Then
+                                FileList.Items.Add(DroppedItem.Text)
                                 DropFileCount = DropFileCount + 1
                                 If DropFileCount < 2 Then
                                     Me.Text = "T:S:R [Tv Show Renamer] v." + SystemVersion + " - [" + ProgramLanguage.FormStatus + " : " + OnOff + "] - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFileToList
@@ -109,7 +109,7 @@ SkipError3:
                                     Me.Text = "T:S:R [Tv Show Renamer] v." + SystemVersion + " - [" + ProgramLanguage.FormStatus + " : " + OnOff + "] - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFilesToList
                                     AddTxT = " - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFilesToList
                                 End If
-                                FName = lvwX.Text
+                                FName = DroppedItem.Text
                                 CountFilExt()
                                 GetTVInfo()
                             End If
@@ -122,22 +122,22 @@ SkipError3:
                             ' inside a dropped folder.
                             If My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".mkv" Or My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".avi" Or My.Computer.FileSystem.GetFileInfo(file).Extension.ToLower() = ".mp4" Then
                                 FilePath = Path.GetDirectoryName(file)
-                                lvwX.Text = System.IO.Path.GetFileNameWithoutExtension(file)
+                                DroppedItem.Text = System.IO.Path.GetFileNameWithoutExtension(file)
                                 FileExt = My.Computer.FileSystem.GetFileInfo(file).Extension
                                 For Each s As Object In FileList.Items
-                                    If s.SubItems(0).Text.ToString.Equals(lvwX.Text) Then
+                                    If s.SubItems(0).Text.ToString.Equals(DroppedItem.Text) Then
                                         If s.SubItems(1).Text.ToString.Equals(FileExt) Then
-                                            GoTo SkipError4
+                                            GoTo NextFolderFile
                                         End If
                                     End If
                                 Next
 
-                                If lvwX.Text.Contains("Sample") = True Or lvwX.Text.Contains("sample") = True Or lvwX.Text.Contains(" - ") = True Or lvwX.Text.Contains(" . ") = True Or lvwX.Text.Contains(" ") = True Then
-                                    GoTo SkipError4
+                                If DroppedItem.Text.Contains("Sample") = True Or DroppedItem.Text.Contains("sample") = True Or DroppedItem.Text.Contains(" - ") = True Or DroppedItem.Text.Contains(" . ") = True Or DroppedItem.Text.Contains(" ") = True Then
+                                    GoTo NextFolderFile
                                 End If
 
-                                If lvwX.Text.Contains("S0") = True Or lvwX.Text.Contains("S1") = True Or lvwX.Text.Contains("S2") = True Or lvwX.Text.Contains("S3") = True Or lvwX.Text.Contains("S4") = True Or lvwX.Text.Contains("s0") = True Or lvwX.Text.Contains("s1") = True Or lvwX.Text.Contains("s2") = True Or lvwX.Text.Contains("s3") = True Or lvwX.Text.Contains("s4") = True Then
-                                    FileList.Items.Add(lvwX.Text)
+                                If DroppedItem.Text.Contains("S0") = True Or DroppedItem.Text.Contains("S1") = True Or DroppedItem.Text.Contains("S2") = True Or DroppedItem.Text.Contains("S3") = True Or DroppedItem.Text.Contains("S4") = True Or DroppedItem.Text.Contains("s0") = True Or DroppedItem.Text.Contains("s1") = True Or DroppedItem.Text.Contains("s2") = True Or DroppedItem.Text.Contains("s3") = True Or DroppedItem.Text.Contains("s4") = True Then
+                                    FileList.Items.Add(DroppedItem.Text)
                                     DropFileCount = DropFileCount + 1
                                     If DropFileCount < 2 Then
                                         Me.Text = "T:S:R [Tv Show Renamer] v." + SystemVersion + " - [" + ProgramLanguage.FormStatus + " : " + OnOff + "] - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFileToList
@@ -146,32 +146,32 @@ SkipError3:
                                         Me.Text = "T:S:R [Tv Show Renamer] v." + SystemVersion + " - [" + ProgramLanguage.FormStatus + " : " + OnOff + "] - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFilesToList
                                         AddTxT = " - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFilesToList
                                     End If
-                                    FName = lvwX.Text
+                                    FName = DroppedItem.Text
                                     CountFilExt()
                                     GetTVInfo()
                                 End If
                             End If
-SkipError4:
+NextFolderFile:
                         Next
                     Else
                         If My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".mkv" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".avi" Or My.Computer.FileSystem.GetFileInfo(files(count)).Extension.ToLower() = ".mp4" Then
                             FilePath = Path.GetDirectoryName(files(count))
-                            lvwX.Text = System.IO.Path.GetFileNameWithoutExtension(files(count))
+                            DroppedItem.Text = System.IO.Path.GetFileNameWithoutExtension(files(count))
                             FileExt = My.Computer.FileSystem.GetFileInfo(files(count)).Extension
                             For Each s As Object In FileList.Items
-                                If s.SubItems(0).Text.ToString.Equals(lvwX.Text) Then
+                                If s.SubItems(0).Text.ToString.Equals(DroppedItem.Text) Then
                                     If s.SubItems(1).Text.ToString.Equals(FileExt) Then
-                                        GoTo SkipError1
+                                        GoTo NextDroppedPath
                                     End If
                                 End If
                             Next
 
-                            If lvwX.Text.Contains("Sample") = True Or lvwX.Text.Contains("sample") = True Or lvwX.Text.Contains(" - ") = True Or lvwX.Text.Contains(" . ") = True Or lvwX.Text.Contains(" ") = True Then
-                                GoTo SkipError1
+                            If DroppedItem.Text.Contains("Sample") = True Or DroppedItem.Text.Contains("sample") = True Or DroppedItem.Text.Contains(" - ") = True Or DroppedItem.Text.Contains(" . ") = True Or DroppedItem.Text.Contains(" ") = True Then
+                                GoTo NextDroppedPath
                             End If
 
-                            If lvwX.Text.Contains("S0") = True Or lvwX.Text.Contains("S1") = True Or lvwX.Text.Contains("S2") = True Or lvwX.Text.Contains("S3") = True Or lvwX.Text.Contains("S4") = True Or lvwX.Text.Contains("s0") = True Or lvwX.Text.Contains("s1") = True Or lvwX.Text.Contains("s2") = True Or lvwX.Text.Contains("s3") = True Or lvwX.Text.Contains("s4") = True Then
-                                FileList.Items.Add(lvwX.Text)
+                            If DroppedItem.Text.Contains("S0") = True Or DroppedItem.Text.Contains("S1") = True Or DroppedItem.Text.Contains("S2") = True Or DroppedItem.Text.Contains("S3") = True Or DroppedItem.Text.Contains("S4") = True Or DroppedItem.Text.Contains("s0") = True Or DroppedItem.Text.Contains("s1") = True Or DroppedItem.Text.Contains("s2") = True Or DroppedItem.Text.Contains("s3") = True Or DroppedItem.Text.Contains("s4") = True Then
+                                FileList.Items.Add(DroppedItem.Text)
                                 DropFileCount = DropFileCount + 1
                                 If DropFileCount < 2 Then
                                     Me.Text = "T:S:R [Tv Show Renamer] v." + SystemVersion + " - [" + ProgramLanguage.FormStatus + " : " + OnOff + "] - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFileToList
@@ -180,14 +180,14 @@ SkipError4:
                                     Me.Text = "T:S:R [Tv Show Renamer] v." + SystemVersion + " - [" + ProgramLanguage.FormStatus + " : " + OnOff + "] - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFilesToList
                                     AddTxT = " - " + ProgramLanguage.AddTxTWorkingAdding + DropFileCount.ToString + ProgramLanguage.AddTxTFilesToList
                                 End If
-                                FName = lvwX.Text
+                                FName = DroppedItem.Text
                                 CountFilExt()
                                 GetTVInfo()
                             End If
                         End If
                     End If
                 End If
-SkipError1:
+NextDroppedPath:
             Next
             ' Columns are sized to content once after all entries are added, then ColSize runs for
             ' the final layout.
@@ -204,7 +204,6 @@ SkipError1:
             Me.Text = "T:S:R [Tv Show Renamer] v." + SystemVersion + " - [" + ProgramLanguage.FormStatus + " : " + OnOff + "] - " + ProgramLanguage.AddTxTDoneAdding + ": " + DropFileCount.ToString + ProgramLanguage.AddTxTFilesToList
             AddTxT = " - " + ProgramLanguage.AddTxTDoneAdding + ": " + DropFileCount.ToString + ProgramLanguage.AddTxTFilesToList
         End If
-SkipError2:
         ' The counter is reset here, so the next drop starts its status text from zero.
         DropFileCount = 0
         ' Count is an Integer, so comparing it with Nothing compares with 0. The program is
@@ -387,14 +386,14 @@ SkipError2:
         PatchForm.Show()
     End Sub
 
-    Private Sub ToolStripMenuItem1_DropDownOpened(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.DropDownOpened
+    Private Sub FilesToolStripMenuItem_DropDownOpened(sender As Object, e As EventArgs) Handles FilesToolStripMenuItem.DropDownOpened
         ' The menu text turns black while the drop-down is open.
-        ToolStripMenuItem1.ForeColor = Color.Black
+        FilesToolStripMenuItem.ForeColor = Color.Black
     End Sub
 
-    Private Sub ToolStripMenuItem1_DropDownClosed(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.DropDownClosed
+    Private Sub FilesToolStripMenuItem_DropDownClosed(sender As Object, e As EventArgs) Handles FilesToolStripMenuItem.DropDownClosed
         ' On close the text takes the About item's color, so both menu entries look alike again.
-        ToolStripMenuItem1.ForeColor = AboutToolStripMenuItem.ForeColor
+        FilesToolStripMenuItem.ForeColor = AboutToolStripMenuItem.ForeColor
     End Sub
 
 #End Region

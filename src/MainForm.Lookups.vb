@@ -63,10 +63,10 @@ Partial Public Class MainForm
         SettingsForm.ActivateAutoMove.Checked = ActivateAutoMove
         SettingsForm.DelDirChk.Checked = DelDir
         SettingsForm.SplitDropBox.Text = FileSplit
-        SettingsForm.TTT.Text = TvTitleToken
-        SettingsForm.ST.Text = SeasonToken
-        SettingsForm.ET.Text = EpisodeToken
-        SettingsForm.ETT.Text = EpisodeTitleToken
+        SettingsForm.TvTitleTokenBox.Text = TvTitleToken
+        SettingsForm.SeasonTokenBox.Text = SeasonToken
+        SettingsForm.EpisodeTokenBox.Text = EpisodeToken
+        SettingsForm.EpisodeTitleTokenBox.Text = EpisodeTitleToken
         ' The controls are filled only after every key has been read, so a failed read above
         ' leaves the form showing its previous values.
         SettingsForm.ActivateAutomaticRenaming.Checked = ActivateAutoRename

@@ -13,13 +13,13 @@ Partial Public Class MainForm
 
         MenuStrip1.BackColor = MenuBackColor
         MenuStrip1.ForeColor = MenuForeColor
-        ToolStripMenuItem1.ForeColor = MenuForeColor
+        FilesToolStripMenuItem.ForeColor = MenuForeColor
         ' This assumes the menu has at least two drop-down items. Fewer throws
         ' ArgumentOutOfRangeException, and any item after index 1 keeps its old colors.
-        ToolStripMenuItem1.DropDownItems.Item(0).BackColor = MenuBackColor
-        ToolStripMenuItem1.DropDownItems.Item(0).ForeColor = MenuForeColor
-        ToolStripMenuItem1.DropDownItems.Item(1).BackColor = MenuBackColor
-        ToolStripMenuItem1.DropDownItems.Item(1).ForeColor = MenuForeColor
+        FilesToolStripMenuItem.DropDownItems.Item(0).BackColor = MenuBackColor
+        FilesToolStripMenuItem.DropDownItems.Item(0).ForeColor = MenuForeColor
+        FilesToolStripMenuItem.DropDownItems.Item(1).BackColor = MenuBackColor
+        FilesToolStripMenuItem.DropDownItems.Item(1).ForeColor = MenuForeColor
         AboutToolStripMenuItem.ForeColor = MenuForeColor
         PatchNotesToolStripMenuItem.ForeColor = MenuForeColor
 
@@ -98,14 +98,14 @@ Partial Public Class MainForm
         SettingsForm.SplitDropBox.BackColor = ComboBoxBackColor
         SettingsForm.SplitDropBox.ForeColor = ComboBoxForeColor
         SettingsForm.FilenameTokenLabel.ForeColor = LabelColor
-        SettingsForm.TTT.BackColor = EditBackColor
-        SettingsForm.TTT.ForeColor = EditForeColor
-        SettingsForm.ST.BackColor = EditBackColor
-        SettingsForm.ST.ForeColor = EditForeColor
-        SettingsForm.ET.BackColor = EditBackColor
-        SettingsForm.ET.ForeColor = EditForeColor
-        SettingsForm.ETT.BackColor = EditBackColor
-        SettingsForm.ETT.ForeColor = EditForeColor
+        SettingsForm.TvTitleTokenBox.BackColor = EditBackColor
+        SettingsForm.TvTitleTokenBox.ForeColor = EditForeColor
+        SettingsForm.SeasonTokenBox.BackColor = EditBackColor
+        SettingsForm.SeasonTokenBox.ForeColor = EditForeColor
+        SettingsForm.EpisodeTokenBox.BackColor = EditBackColor
+        SettingsForm.EpisodeTokenBox.ForeColor = EditForeColor
+        SettingsForm.EpisodeTitleTokenBox.BackColor = EditBackColor
+        SettingsForm.EpisodeTitleTokenBox.ForeColor = EditForeColor
         SettingsForm.SettingsInfo.BackColor = RichTxTBackColor
         SettingsForm.SettingsInfo.ForeColor = RichTxTForeColor
         SettingsForm.BtnFilePath.BackColor = BtnBackColor

@@ -176,7 +176,7 @@ Public Class ProgramLanguage
         ProgramLanguage.AddTxTDoneAdding = "Done! [Added "
         ' Forms are reached through their type names, which in Visual Basic means each form's
         ' default instance. A copy of a form created with New keeps its designer text.
-        MainForm.ToolStripMenuItem1.Text = "Files"
+        MainForm.FilesToolStripMenuItem.Text = "Files"
         MainForm.AboutToolStripMenuItem.Text = "About"
         MainForm.PatchNotesToolStripMenuItem.Text = "Patch Notes"
         MainForm.SettingsToolStripMenuItem.Text = "Settings"
@@ -439,7 +439,7 @@ Public Class ProgramLanguage
         ProgramLanguage.AddTxTFileToList = " fil til listen]"
         ProgramLanguage.AddTxTFilesToList = " filer til listen]"
         ProgramLanguage.AddTxTDoneAdding = "Udført! [Tilføjede "
-        MainForm.ToolStripMenuItem1.Text = "Filer"
+        MainForm.FilesToolStripMenuItem.Text = "Filer"
         MainForm.AboutToolStripMenuItem.Text = "Om"
         MainForm.PatchNotesToolStripMenuItem.Text = "Opdaterings Info"
         MainForm.SettingsToolStripMenuItem.Text = "Indstillinger"

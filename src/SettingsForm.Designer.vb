@@ -26,13 +26,13 @@ Partial Class SettingsForm
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SettingsForm))
         Me.ThemeBox = New System.Windows.Forms.ComboBox()
         Me.ChooseThemeLabel = New System.Windows.Forms.Label()
-        Me.TTT = New System.Windows.Forms.TextBox()
-        Me.ST = New System.Windows.Forms.TextBox()
-        Me.EksSpl1 = New System.Windows.Forms.Label()
+        Me.TvTitleTokenBox = New System.Windows.Forms.TextBox()
+        Me.SeasonTokenBox = New System.Windows.Forms.TextBox()
+        Me.SplitExample1 = New System.Windows.Forms.Label()
         Me.SettingsInfo = New System.Windows.Forms.RichTextBox()
-        Me.EksSpl2 = New System.Windows.Forms.Label()
-        Me.ET = New System.Windows.Forms.TextBox()
-        Me.ETT = New System.Windows.Forms.TextBox()
+        Me.SplitExample2 = New System.Windows.Forms.Label()
+        Me.EpisodeTokenBox = New System.Windows.Forms.TextBox()
+        Me.EpisodeTitleTokenBox = New System.Windows.Forms.TextBox()
         Me.ShowZero = New System.Windows.Forms.CheckBox()
         Me.BtnOk = New System.Windows.Forms.Button()
         Me.FilenameSplitLabel = New System.Windows.Forms.Label()
@@ -79,35 +79,35 @@ Partial Class SettingsForm
         Me.ChooseThemeLabel.TabIndex = 1
         Me.ChooseThemeLabel.Text = "Choose Theme :"
         '
-        'TTT
+        'TvTitleTokenBox
         '
-        Me.TTT.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TTT.Location = New System.Drawing.Point(51, 439)
-        Me.TTT.Name = "TTT"
-        Me.TTT.Size = New System.Drawing.Size(35, 24)
-        Me.TTT.TabIndex = 10
-        Me.ToolTip1.SetToolTip(Me.TTT, "If left blank it won't show TvTitle / Show name" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "in the new file name, it will be shown like t" &
+        Me.TvTitleTokenBox.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TvTitleTokenBox.Location = New System.Drawing.Point(51, 439)
+        Me.TvTitleTokenBox.Name = "TvTitleTokenBox"
+        Me.TvTitleTokenBox.Size = New System.Drawing.Size(35, 24)
+        Me.TvTitleTokenBox.TabIndex = 10
+        Me.ToolTip1.SetToolTip(Me.TvTitleTokenBox, "If left blank it won't show TvTitle / Show name" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "in the new file name, it will be shown like t" &
         "his :" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "SxxExx - Episode Title")
         '
-        'ST
+        'SeasonTokenBox
         '
-        Me.ST.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ST.Location = New System.Drawing.Point(109, 439)
-        Me.ST.Name = "ST"
-        Me.ST.Size = New System.Drawing.Size(35, 24)
-        Me.ST.TabIndex = 11
-        Me.ToolTip1.SetToolTip(Me.ST, "If left blank it won't show the season number" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "in the new file name, it will be showen li" &
+        Me.SeasonTokenBox.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SeasonTokenBox.Location = New System.Drawing.Point(109, 439)
+        Me.SeasonTokenBox.Name = "SeasonTokenBox"
+        Me.SeasonTokenBox.Size = New System.Drawing.Size(35, 24)
+        Me.SeasonTokenBox.TabIndex = 11
+        Me.ToolTip1.SetToolTip(Me.SeasonTokenBox, "If left blank it won't show the season number" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "in the new file name, it will be showen li" &
         "ke this :" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Tv Title - Exx - Episode Title" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10))
         '
-        'EksSpl1
+        'SplitExample1
         '
-        Me.EksSpl1.AutoSize = True
-        Me.EksSpl1.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.EksSpl1.Location = New System.Drawing.Point(88, 442)
-        Me.EksSpl1.Name = "EksSpl1"
-        Me.EksSpl1.Size = New System.Drawing.Size(21, 17)
-        Me.EksSpl1.TabIndex = 5
-        Me.EksSpl1.Text = " - "
+        Me.SplitExample1.AutoSize = True
+        Me.SplitExample1.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SplitExample1.Location = New System.Drawing.Point(88, 442)
+        Me.SplitExample1.Name = "SplitExample1"
+        Me.SplitExample1.Size = New System.Drawing.Size(21, 17)
+        Me.SplitExample1.TabIndex = 5
+        Me.SplitExample1.Text = " - "
         '
         'SettingsInfo
         '
@@ -121,34 +121,34 @@ Partial Class SettingsForm
         Me.SettingsInfo.TabIndex = 6
         Me.SettingsInfo.Text = ""
         '
-        'EksSpl2
+        'SplitExample2
         '
-        Me.EksSpl2.AutoSize = True
-        Me.EksSpl2.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.EksSpl2.Location = New System.Drawing.Point(181, 442)
-        Me.EksSpl2.Name = "EksSpl2"
-        Me.EksSpl2.Size = New System.Drawing.Size(21, 17)
-        Me.EksSpl2.TabIndex = 8
-        Me.EksSpl2.Text = " - "
+        Me.SplitExample2.AutoSize = True
+        Me.SplitExample2.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SplitExample2.Location = New System.Drawing.Point(181, 442)
+        Me.SplitExample2.Name = "SplitExample2"
+        Me.SplitExample2.Size = New System.Drawing.Size(21, 17)
+        Me.SplitExample2.TabIndex = 8
+        Me.SplitExample2.Text = " - "
         '
-        'ET
+        'EpisodeTokenBox
         '
-        Me.ET.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ET.Location = New System.Drawing.Point(145, 439)
-        Me.ET.Name = "ET"
-        Me.ET.Size = New System.Drawing.Size(35, 24)
-        Me.ET.TabIndex = 12
-        Me.ToolTip1.SetToolTip(Me.ET, "If left blank it won't show episode name" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "in the new file name, it will be shown like t" &
+        Me.EpisodeTokenBox.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.EpisodeTokenBox.Location = New System.Drawing.Point(145, 439)
+        Me.EpisodeTokenBox.Name = "EpisodeTokenBox"
+        Me.EpisodeTokenBox.Size = New System.Drawing.Size(35, 24)
+        Me.EpisodeTokenBox.TabIndex = 12
+        Me.ToolTip1.SetToolTip(Me.EpisodeTokenBox, "If left blank it won't show episode name" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "in the new file name, it will be shown like t" &
         "his :" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Tv Title - Sxx - Episode Title" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10))
         '
-        'ETT
+        'EpisodeTitleTokenBox
         '
-        Me.ETT.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ETT.Location = New System.Drawing.Point(202, 439)
-        Me.ETT.Name = "ETT"
-        Me.ETT.Size = New System.Drawing.Size(35, 24)
-        Me.ETT.TabIndex = 13
-        Me.ToolTip1.SetToolTip(Me.ETT, "If left blank it won't show Episode Title" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "in the new file name, it will be shown like t" &
+        Me.EpisodeTitleTokenBox.Font = New System.Drawing.Font("Times New Roman", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.EpisodeTitleTokenBox.Location = New System.Drawing.Point(202, 439)
+        Me.EpisodeTitleTokenBox.Name = "EpisodeTitleTokenBox"
+        Me.EpisodeTitleTokenBox.Size = New System.Drawing.Size(35, 24)
+        Me.EpisodeTitleTokenBox.TabIndex = 13
+        Me.ToolTip1.SetToolTip(Me.EpisodeTitleTokenBox, "If left blank it won't show Episode Title" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "in the new file name, it will be shown like t" &
         "his :" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Tv Title - SxxExx")
         '
         'ShowZero
@@ -388,13 +388,13 @@ Partial Class SettingsForm
         Me.Controls.Add(Me.FilenameSplitLabel)
         Me.Controls.Add(Me.SplitDropBox)
         Me.Controls.Add(Me.ShowZero)
-        Me.Controls.Add(Me.ETT)
-        Me.Controls.Add(Me.EksSpl2)
-        Me.Controls.Add(Me.ET)
+        Me.Controls.Add(Me.EpisodeTitleTokenBox)
+        Me.Controls.Add(Me.SplitExample2)
+        Me.Controls.Add(Me.EpisodeTokenBox)
         Me.Controls.Add(Me.SettingsInfo)
-        Me.Controls.Add(Me.EksSpl1)
-        Me.Controls.Add(Me.ST)
-        Me.Controls.Add(Me.TTT)
+        Me.Controls.Add(Me.SplitExample1)
+        Me.Controls.Add(Me.SeasonTokenBox)
+        Me.Controls.Add(Me.TvTitleTokenBox)
         Me.Controls.Add(Me.ChooseThemeLabel)
         Me.Controls.Add(Me.ThemeBox)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -411,13 +411,13 @@ Partial Class SettingsForm
 
     Friend WithEvents ThemeBox As System.Windows.Forms.ComboBox
     Friend WithEvents ChooseThemeLabel As System.Windows.Forms.Label
-    Friend WithEvents TTT As System.Windows.Forms.TextBox
-    Friend WithEvents ST As System.Windows.Forms.TextBox
-    Friend WithEvents EksSpl1 As System.Windows.Forms.Label
+    Friend WithEvents TvTitleTokenBox As System.Windows.Forms.TextBox
+    Friend WithEvents SeasonTokenBox As System.Windows.Forms.TextBox
+    Friend WithEvents SplitExample1 As System.Windows.Forms.Label
     Friend WithEvents SettingsInfo As System.Windows.Forms.RichTextBox
-    Friend WithEvents EksSpl2 As System.Windows.Forms.Label
-    Friend WithEvents ET As System.Windows.Forms.TextBox
-    Friend WithEvents ETT As System.Windows.Forms.TextBox
+    Friend WithEvents SplitExample2 As System.Windows.Forms.Label
+    Friend WithEvents EpisodeTokenBox As System.Windows.Forms.TextBox
+    Friend WithEvents EpisodeTitleTokenBox As System.Windows.Forms.TextBox
     Friend WithEvents ShowZero As System.Windows.Forms.CheckBox
     Friend WithEvents BtnOk As System.Windows.Forms.Button
     Friend WithEvents FilenameSplitLabel As System.Windows.Forms.Label

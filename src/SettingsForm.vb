@@ -37,8 +37,8 @@ Public Class SettingsForm
         ThemeBox.Items.Add("Normal Tema")
     End Sub
     Public Sub SplitChange()
-        EksSpl1.Text = FileSpl
-        EksSpl2.Text = FileSpl
+        SplitExample1.Text = FileSpl
+        SplitExample2.Text = FileSpl
     End Sub
     Sub CheckTheme()
         ' Index 0 is English and 1 is Danish. Any other value leaves ThemeName as it was.
@@ -91,16 +91,16 @@ Public Class SettingsForm
         ' Split and tokens can only be edited while MainForm's file list is empty.
         If MainForm.FileList.Items.Count = 0 Then
             SplitDropBox.Enabled = True
-            TTT.Enabled = True
-            ST.Enabled = True
-            ET.Enabled = True
-            ETT.Enabled = True
+            TvTitleTokenBox.Enabled = True
+            SeasonTokenBox.Enabled = True
+            EpisodeTokenBox.Enabled = True
+            EpisodeTitleTokenBox.Enabled = True
         Else
             SplitDropBox.Enabled = False
-            TTT.Enabled = False
-            ST.Enabled = False
-            ET.Enabled = False
-            ETT.Enabled = False
+            TvTitleTokenBox.Enabled = False
+            SeasonTokenBox.Enabled = False
+            EpisodeTokenBox.Enabled = False
+            EpisodeTitleTokenBox.Enabled = False
         End If
 
         ' Keeps the rule that Delete Folder is only usable while auto move is on.
@@ -314,31 +314,31 @@ Public Class SettingsForm
         writeIni(File, "TV SHOW INFO", "Filename Split", SplitDropBox.Text)
     End Sub
 
-    Private Sub TTT_TextChanged(sender As Object, e As EventArgs) Handles TTT.TextChanged
+    Private Sub TvTitleTokenBox_TextChanged(sender As Object, e As EventArgs) Handles TvTitleTokenBox.TextChanged
         ' Only an empty box or an exact token is saved. Typing "T", "TT", "TT$" writes once, at
         ' "TT$". The comparison is case-sensitive.
-        If TTT.Text = "" Or TTT.Text = "TT$" Then
-            writeIni(File, "TV SHOW INFO", "Tv Title", TTT.Text)
+        If TvTitleTokenBox.Text = "" Or TvTitleTokenBox.Text = "TT$" Then
+            writeIni(File, "TV SHOW INFO", "Tv Title", TvTitleTokenBox.Text)
         End If
     End Sub
 
-    Private Sub ST_TextChanged(sender As Object, e As EventArgs) Handles ST.TextChanged
+    Private Sub SeasonTokenBox_TextChanged(sender As Object, e As EventArgs) Handles SeasonTokenBox.TextChanged
         ' Two tokens are accepted, as the settings help text lists them: SU$ for an upper-case
         ' season and sl$ for a lower-case one.
-        If ST.Text = "" Or ST.Text = "SU$" Or ST.Text = "sl$" Then
-            writeIni(File, "TV SHOW INFO", "Season", ST.Text)
+        If SeasonTokenBox.Text = "" Or SeasonTokenBox.Text = "SU$" Or SeasonTokenBox.Text = "sl$" Then
+            writeIni(File, "TV SHOW INFO", "Season", SeasonTokenBox.Text)
         End If
     End Sub
 
-    Private Sub ET_TextChanged(sender As Object, e As EventArgs) Handles ET.TextChanged
-        If ET.Text = "" Or ET.Text = "EU$" Or ET.Text = "el$" Then
-            writeIni(File, "TV SHOW INFO", "Episode", ET.Text)
+    Private Sub EpisodeTokenBox_TextChanged(sender As Object, e As EventArgs) Handles EpisodeTokenBox.TextChanged
+        If EpisodeTokenBox.Text = "" Or EpisodeTokenBox.Text = "EU$" Or EpisodeTokenBox.Text = "el$" Then
+            writeIni(File, "TV SHOW INFO", "Episode", EpisodeTokenBox.Text)
         End If
     End Sub
 
-    Private Sub ETT_TextChanged(sender As Object, e As EventArgs) Handles ETT.TextChanged
-        If ETT.Text = "" Or ETT.Text = "ET$" Then
-            writeIni(File, "TV SHOW INFO", "Episode Title", ETT.Text)
+    Private Sub EpisodeTitleTokenBox_TextChanged(sender As Object, e As EventArgs) Handles EpisodeTitleTokenBox.TextChanged
+        If EpisodeTitleTokenBox.Text = "" Or EpisodeTitleTokenBox.Text = "ET$" Then
+            writeIni(File, "TV SHOW INFO", "Episode Title", EpisodeTitleTokenBox.Text)
         End If
     End Sub
 

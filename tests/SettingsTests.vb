@@ -40,8 +40,8 @@ Public Class SettingsTests
                     Dim main = Start()
                     InSettings(main, Sub(settings)
                                          settings.SplitDropBox.Text = "*.*"
-                                         settings.ST.Text = "sl$"
-                                         settings.TTT.Text = "TT"
+                                         settings.SeasonTokenBox.Text = "sl$"
+                                         settings.TvTitleTokenBox.Text = "TT"
                                      End Sub)
                     Assert.Equal({"*.*", "sl$", "TT$"}, {Saved("Filename Split"), Saved("Season"), Saved("Tv Title")})
                     OpenFolder(main)
