@@ -22,8 +22,8 @@ Partial Public Class MainForm
                 ' used.
                 Dim NewFileName As New IO.FileInfo(Path.GetFileNameWithoutExtension(file))
                 For Each item In FileList.Items
-                    If item.SubItems(0).Text.ToString.Equals(NewFileName.Name) Then
-                        If item.SubItems(1).Text.ToString.Equals(FileExt) Then
+                    If item.SubItems(0).Text.Equals(NewFileName.Name) Then
+                        If item.SubItems(1).Text.Equals(FileExt) Then
                             ' A name and extension already in the list skips only this file.
                             GoTo NextFile
                         End If
@@ -41,7 +41,7 @@ Partial Public Class MainForm
                         NewFileName.Name.Contains("S4") Or NewFileName.Name.Contains("s0") Or
                         NewFileName.Name.Contains("s1") Or NewFileName.Name.Contains("s2") Or
                         NewFileName.Name.Contains("s3") Or NewFileName.Name.Contains("s4") Then
-                        Dim NewItem As ListViewItem = FileList.Items.Add(NewFileName.Name)
+                        FileList.Items.Add(NewFileName.Name)
                         OpenFilesCount = OpenFilesCount + 1
                         ' Below 2 the singular text is used, otherwise the plural text.
                         If OpenFilesCount < 2 Then

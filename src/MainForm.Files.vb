@@ -126,16 +126,11 @@ FindTitle:
                     TVMazeEpisodeTitle = Regex.Replace(TVMazeEpisodeTitle, "[`:,;~!@#&%^$*+=|{}\/<>?£]", "")
                 End If
 
-                Dim LCs = Season.ToLower
-                Dim LCe = Episode.ToLower
-
-                Dim r As String = ReadName
-                Dim t As String = TVMazeEpisodeTitle
                 Dim S As String = Season
-                Dim s0 As String = LCs
+                Dim s0 As String = Season.ToLower
                 Dim E As String = Episode
-                Dim e0 As String = LCe
-                Dim es As String = SettingsForm.SplitExample1.Text
+                Dim e0 As String = Episode.ToLower
+                Dim SplitText As String = SettingsForm.SplitExample1.Text
 
                 item.SubItems.Add(FileExt)
                 item.SubItems.Add(FilePath)
@@ -154,9 +149,9 @@ FindTitle:
                 End If
 
                 If TvTitleToken = "" Then
-                    item.SubItems.Add(S & s0 & E & e0 & es & t) ' [SxxExx - " & TVMazeEpisodeTitle & "]
+                    item.SubItems.Add(S & s0 & E & e0 & SplitText & TVMazeEpisodeTitle) ' [SxxExx - " & TVMazeEpisodeTitle & "]
                 Else
-                    item.SubItems.Add(r & es & S & s0 & E & e0 & es & t) ' [xxx - SxxExx - " & TVMazeEpisodeTitle & "]
+                    item.SubItems.Add(ReadName & SplitText & S & s0 & E & e0 & SplitText & TVMazeEpisodeTitle) ' [xxx - SxxExx - " & TVMazeEpisodeTitle & "]
                 End If
 
                 If ShowSRTFiles = True Then
@@ -425,7 +420,7 @@ CheckErr:
 
         For Each entry As KeyValuePair(Of String, Integer) In TVNameArr
             If entry.Value = 1 Then
-                OnlyOneSRTArr.Add(entry.Key.ToString)
+                OnlyOneSRTArr.Add(entry.Key)
             Else
                 Continue For
             End If
@@ -456,9 +451,9 @@ CheckErr:
 
                         ' With subtitles shown, a video and a subtitle can share a name, so a file
                         ' counts as a duplicate only when the extension matches too.
-                        If LiItem.SubItems(0).Text.ToString().Equals(fileName) Then
+                        If LiItem.SubItems(0).Text.Equals(fileName) Then
 
-                            If LiItem.SubItems(1).Text.ToString().Equals(FileExt) Then
+                            If LiItem.SubItems(1).Text.Equals(FileExt) Then
 
                                 GoTo NextFile
 
@@ -524,7 +519,7 @@ CheckErr:
 
                     For Each LiItem In FileList.Items
                         ' Without subtitles, a matching name alone is enough to skip the file.
-                        If LiItem.SubItems(0).Text.ToString().Equals(fileName) Then
+                        If LiItem.SubItems(0).Text.Equals(fileName) Then
                             GoTo NextFile
                         End If
                     Next

@@ -16,7 +16,6 @@ Partial Public Class MainForm
     Private Sub FileList_DragDrop(sender As Object, e As DragEventArgs) Handles FileList.DragDrop
 
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
-            Dim SingleDirectory = CType(e.Data.GetData(DataFormats.FileDrop), System.Array).GetValue(0).ToString()
 
             Dim file As String
             Dim files() As String
@@ -38,8 +37,8 @@ Partial Public Class MainForm
                                 DroppedItem.Text = System.IO.Path.GetFileNameWithoutExtension(file)
                                 FileExt = My.Computer.FileSystem.GetFileInfo(file).Extension
                                 For Each s As Object In FileList.Items
-                                    If s.SubItems(0).Text.ToString.Equals(DroppedItem.Text) Then
-                                        If s.SubItems(1).Text.ToString.Equals(FileExt) Then
+                                    If s.SubItems(0).Text.Equals(DroppedItem.Text) Then
+                                        If s.SubItems(1).Text.Equals(FileExt) Then
                                             GoTo NextFolderFileWithSRT
                                         End If
                                     End If
@@ -88,8 +87,8 @@ NextFolderFileWithSRT:
                             DroppedItem.Text = System.IO.Path.GetFileNameWithoutExtension(files(count))
                             FileExt = My.Computer.FileSystem.GetFileInfo(files(count)).Extension
                             For Each s As Object In FileList.Items
-                                If s.SubItems(0).Text.ToString.Equals(DroppedItem.Text) Then
-                                    If s.SubItems(1).Text.ToString.Equals(FileExt) Then
+                                If s.SubItems(0).Text.Equals(DroppedItem.Text) Then
+                                    If s.SubItems(1).Text.Equals(FileExt) Then
                                         GoTo NextDroppedPath
                                     End If
                                 End If
@@ -125,8 +124,8 @@ NextFolderFileWithSRT:
                                 DroppedItem.Text = System.IO.Path.GetFileNameWithoutExtension(file)
                                 FileExt = My.Computer.FileSystem.GetFileInfo(file).Extension
                                 For Each s As Object In FileList.Items
-                                    If s.SubItems(0).Text.ToString.Equals(DroppedItem.Text) Then
-                                        If s.SubItems(1).Text.ToString.Equals(FileExt) Then
+                                    If s.SubItems(0).Text.Equals(DroppedItem.Text) Then
+                                        If s.SubItems(1).Text.Equals(FileExt) Then
                                             GoTo NextFolderFile
                                         End If
                                     End If
@@ -159,8 +158,8 @@ NextFolderFile:
                             DroppedItem.Text = System.IO.Path.GetFileNameWithoutExtension(files(count))
                             FileExt = My.Computer.FileSystem.GetFileInfo(files(count)).Extension
                             For Each s As Object In FileList.Items
-                                If s.SubItems(0).Text.ToString.Equals(DroppedItem.Text) Then
-                                    If s.SubItems(1).Text.ToString.Equals(FileExt) Then
+                                If s.SubItems(0).Text.Equals(DroppedItem.Text) Then
+                                    If s.SubItems(1).Text.Equals(FileExt) Then
                                         GoTo NextDroppedPath
                                     End If
                                 End If

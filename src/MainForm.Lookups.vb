@@ -91,8 +91,6 @@ Partial Public Class MainForm
             ' Any failure is stored as the full exception text. That makes ErrMsg non-empty, so
             ' GetTitle and GetEpisodeTitle skip their requests for this file.
             ErrMsg = ex.ToString()
-        Finally
-
         End Try
     End Sub
 

@@ -12,7 +12,7 @@ Public Class SettingsForm
     Dim LanguageChanged As Boolean
     Dim ThemeChanged As Boolean
 
-    Dim File As Object = Application.StartupPath + "\Settings.ini"
+    Dim File As String = Application.StartupPath + "\Settings.ini"
     ''' <summary>
     ''' UTF-8 so Danish names such as "Blåt Tema" survive the save.
     ''' </summary>
