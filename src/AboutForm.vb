@@ -20,7 +20,7 @@ Public Class AboutForm
         Version.Text = ProgramLanguage.PrgVersionTxT & MainForm.SystemVersion
 
         Updater.checkinternetconn() 'check for connection
-        Updater.checkupdate("http://updates.example/update/version.txt", "1.6.0.0")
+        Updater.checkupdate("http://updates.example/update/version.txt", MainForm.SystemVersion)
         If Updater.updateavailable = True Then
             BtnVersionCheck.Text = ProgramLanguage.BtnVerCheckNew
         End If

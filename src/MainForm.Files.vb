@@ -646,7 +646,7 @@ NextFile:
         If File.Exists(FileToDelete) = True Then File.Delete(FileToDelete)
 
         Updater.checkinternetconn()
-        Updater.checkupdate("http://updates.example/update/version.txt", "1.6.0.0")
+        Updater.checkupdate("http://updates.example/update/version.txt", SystemVersion)
         If Updater.updateavailable = True Then MsgBox(ProgramLanguage.MSGNewUpdate, MsgBoxStyle.OkOnly)
 
         If ActivateAutoRename = True Then
