@@ -134,9 +134,9 @@ Public Class AddFileForm
                 ' older items already hold their own path at SubItems(1), so the copy lands at a
                 ' later index and is never written. Only the new item gets MoveTo as its path.
                 AutoMoveList.Items.Add(TVShowTitle.Text)
-                For Each col As ListViewItem In AutoMoveList.Items
-                    col.SubItems.Add(MoveTo)
-                    file.WriteLine(col.Text & "#" & col.SubItems(1).Text)
+                For Each item As ListViewItem In AutoMoveList.Items
+                    item.SubItems.Add(MoveTo)
+                    file.WriteLine(item.Text & "#" & item.SubItems(1).Text)
                 Next
                 AutoMoveList.Enabled = True
                 file.Close()
@@ -158,9 +158,9 @@ Public Class AddFileForm
     End Sub
 
     Private Sub AutoMoveList_MouseClick(sender As Object, e As MouseEventArgs) Handles AutoMoveList.MouseClick
-        Dim col = CType(sender, ListView)
-        DisplayTitle(col.FocusedItem.Text)
-        DisplayPath(col.FocusedItem.SubItems(1).Text)
+        Dim list = CType(sender, ListView)
+        DisplayTitle(list.FocusedItem.Text)
+        DisplayPath(list.FocusedItem.SubItems(1).Text)
     End Sub
 
     Private Sub BtnEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnEdit.Click
@@ -184,8 +184,8 @@ Public Class AddFileForm
             ' The entry is taken out while editing. It returns with its new path on the second
             ' click or through BtnNewPath. The list is disabled so the selection cannot change in
             ' between.
-            For Each col As ListViewItem In AutoMoveList.SelectedItems
-                AutoMoveList.Items.Remove(col)
+            For Each item As ListViewItem In AutoMoveList.SelectedItems
+                AutoMoveList.Items.Remove(item)
             Next
             BtnEdit.Enabled = True
         Else
@@ -194,9 +194,9 @@ Public Class AddFileForm
             ' Same re-add pattern as BtnFilePath_Click. Only the re-added entry takes NewPath.Text
             ' as its path.
             AutoMoveList.Items.Add(TvShowColTxt)
-            For Each col As ListViewItem In AutoMoveList.Items
-                col.SubItems.Add(NewPath.Text)
-                file.WriteLine(col.Text & "#" & col.SubItems(1).Text)
+            For Each item As ListViewItem In AutoMoveList.Items
+                item.SubItems.Add(NewPath.Text)
+                file.WriteLine(item.Text & "#" & item.SubItems(1).Text)
             Next
             file.Close()
             BtnFilePath.Enabled = False
@@ -227,11 +227,11 @@ Public Class AddFileForm
             Dim file As New StreamWriter(str)
             ' MultiSelect is off, so at most one entry is removed. The file is then rebuilt from
             ' the entries that remain.
-            For Each col As ListViewItem In AutoMoveList.SelectedItems
-                AutoMoveList.Items.Remove(col)
+            For Each item As ListViewItem In AutoMoveList.SelectedItems
+                AutoMoveList.Items.Remove(item)
             Next
-            For Each col As ListViewItem In AutoMoveList.Items
-                file.WriteLine(col.Text & "#" & col.SubItems(1).Text)
+            For Each item As ListViewItem In AutoMoveList.Items
+                file.WriteLine(item.Text & "#" & item.SubItems(1).Text)
             Next
             file.Close()
             SelectTopItem()
@@ -251,9 +251,9 @@ Public Class AddFileForm
                 Dim file As New StreamWriter(str)
                 MoveTo = FolderBrowserDialog1.SelectedPath
                 AutoMoveList.Items.Add(TvShowColTxt)
-                For Each col As ListViewItem In AutoMoveList.Items
-                    col.SubItems.Add(MoveTo)
-                    file.WriteLine(col.Text & "#" & col.SubItems(1).Text)
+                For Each item As ListViewItem In AutoMoveList.Items
+                    item.SubItems.Add(MoveTo)
+                    file.WriteLine(item.Text & "#" & item.SubItems(1).Text)
                 Next
                 file.Close()
                 ResetEdit()

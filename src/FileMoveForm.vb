@@ -37,7 +37,7 @@ Public Class FileMoveForm
     End Sub
 #End Region
     Dim DelDir As Boolean
-#Region "Remove Duplicated Number"
+#Region "Remove Duplicated Folders"
     ''' <summary>
     ''' Sorting makes equal paths adjacent, so each entry is only compared with its neighbour;
     ''' walking backwards keeps lower indexes valid after RemoveAt. Example: a, a, b becomes a, b.
